@@ -53,9 +53,9 @@ Public Class defaultPlugin
     <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestConnect() Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestConnect
     <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestDisconnect() Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestDisconnect
     <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestDisplayNameModification(ByVal currentDisplayName As String, ByVal newDisplayName As String) Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestDisplayNameModification
-    <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestAutoReconnectModeChange() Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestAutoReconnectModeChange
+    <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestAutoReconnectModeChange(ByVal autoReconnect As Boolean) Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestAutoReconnectModeChange
     <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestDisplayNameUpdate() Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestDisplayNameUpdate
-    <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestListsUpdate() Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestListsUpdate
+    <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestListsUpdate(ByVal list As msnbotplugin.msnbotapp.ImsnBotPlugin.msnlists) Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestListsUpdate
     <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestRemoveContact(ByVal email As String) Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestRemoveContact
     <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestUnBlockContact(ByVal emailAddress As String) Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestUnBlockContact
     <System.ComponentModel.CategoryAttribute("botDefault Events")> Public Event requestRemoveContactFromList(ByVal emailAddress As String, ByVal list As msnbotplugin.msnbotapp.ImsnBotPlugin.msnlists) Implements msnbotplugin.msnbotapp.ImsnBotPlugin.requestRemoveContactFromList

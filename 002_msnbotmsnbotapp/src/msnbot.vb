@@ -2137,7 +2137,7 @@ Public Class msnbot
                pPlugin.isBotConnected = False
            End Sub
 
-           Private Sub pPlugin_requestDisplayNameModification(ByVal newDisplayName As String) Handles pPlugin.requestDisplayNameModification
+           Private Sub pPlugin_requestDisplayNameModification(ByVal currentDisplayName As String, ByVal newDisplayName As String) Handles pPlugin.requestDisplayNameModification
                modifyDisplayName(newDisplayName)
            End Sub
 
@@ -2177,7 +2177,7 @@ Public Class msnbot
                sendMessageToForwardList(message)
            End Sub
 
-           Private Sub pPlugin_requestBlockContact(ByVal contactEmail As String) Handles pPlugin.requestBlockContact
+           Private Sub pPlugin_requestBlockContact(ByVal contactEmail As String, ByVal msnlist As ImsnBotPlugin.msnlists) Handles pPlugin.requestBlockContact
 
                blockContact(contactEmail)
            End Sub
