@@ -7,7 +7,7 @@ namespace MSNBotUI
     using System.Drawing;
     using System.Windows.Forms;
     using System.Resources;
-    using msnbot.msnbotapp.msnbot;
+    using static msnbot.msnbotapp.msnbot;
     using SteepValley.Windows.Forms;
     using SteepValley.Windows.Forms.ThemedControls;
     

@@ -247,7 +247,7 @@ namespace MSNBotUI{
 		    b.proxyPort =	0;
 		    b.proxyUsername = "";
 		    b.proxyPassword = "";
-		    b.proxyType = msnbot.msnbotapp.msnbot.bot.proxyTypes.NOPROXY_NOPROXY;
+		    b.proxyType = msnbot.msnbotapp.msnbot.bot.proxyTypes.None;
 		    b.proxyEnabled = false;
 
             //on le sauvegarde

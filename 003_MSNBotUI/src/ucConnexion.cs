@@ -7,7 +7,7 @@ using System.Resources;
 
 using msnbot;
 using msnbot.msnbotapp;
-using msnbot.msnbotapp.msnbot;
+using static msnbot.msnbotapp.msnbot;
 
 namespace MSNBotUI
 {
@@ -850,10 +850,10 @@ namespace MSNBotUI
 			if (cbProxyEnable.Checked) {
 				comboProxyType.Visible = true;
 
-				// UNK means no proxy type has been chosen yet, so the current combo selection is
+				// None means no proxy type has been chosen yet, so the current combo selection is
 				// kept and only the display is refreshed; otherwise assigning SelectedItem raises
 				// SelectedIndexChanged, which calls modifyProxy itself.
-				if (med.selectedBot.proxyType != bot.proxyTypes.UNK) {
+				if (med.selectedBot.proxyType != bot.proxyTypes.None) {
 					comboProxyType.SelectedItem = med.selectedBot.proxyType;
 				}
 				else {
