@@ -456,10 +456,10 @@ Public Class msnbot
                pPluginsList.Clear()
 
                For j = 0 To dirs.Length - 1
-                   ' Keeps only the file name after the last backslash. For example,
+                   ' Keeps only the file name after the last backslash or slash. For example,
                    ' "C:\bots\plugins\echo.dll" is 24 characters long with its last backslash at
                    ' position 16, so Right takes 8 characters: "echo.dll".
-                   pPluginsList.Add(Right(dirs(j), dirs(j).Length - InStrRev(dirs(j), "\", -1, CompareMethod.Text)))
+                   pPluginsList.Add(Right(dirs(j), dirs(j).Length - InStrRev(dirs(j).Replace("/", "\"), "\", -1, CompareMethod.Text)))
                Next
 
            Catch ex As Exception
@@ -2197,6 +2197,30 @@ Public Class msnbot
            ' ***************************    BOT METHODS ***************************************
            ' *********************************************************************************
            ' *********************************************************************************
+
+           ''' <summary>New bot, offline, with its messenger, its lists and its spooler</summary>
+           Public Sub New()
+
+               pMessenger = New XihSolutions.DotMSN.Messenger
+               pNS = pMessenger.Nameserver
+               pNSprocessor = pMessenger.NameserverProcessor
+
+               pAllowedList = New Hashtable
+               pBlockedList = New Hashtable
+               pForwardList = New Hashtable
+               pReverseList = New Hashtable
+
+               ' The check timer is enabled once the bot is synchronized; the reconnect timer
+               ' by the check timer or the connection failure handlers.
+               pFirstCnx = True
+               pCheckCnxTimer = New System.Timers.Timer(1000)
+               pReconnectTimer = New System.Timers.Timer(10000)
+
+               'Spooler
+               spoolerThread = New System.Threading.Thread(AddressOf pSpooler.start)
+               spoolerThread.IsBackground = True
+               spoolerThread.Start()
+           End Sub
 
            ''' <summary>Set owner object with specified password</summary>
            Public Sub setOwner(ByVal email As String, ByVal password As String)
