@@ -49,7 +49,7 @@ namespace SteepValley.Windows.Forms
 				// Tiles are drawn here, so that they show the chosen columns with their styles.
 				OwnerDraw = value == ExtendedView.Tile;
 				if (value == ExtendedView.Tile)
-					TileSize = new Size(240, Math.Max(LargeImageList != null ? LargeImageList.ImageSize.Height : 32, (tileColumns.Length + 1) * (Font.Height + 2)) + 4);
+					TileSize = new Size(240, Math.Max(LargeImageList != null ? LargeImageList.ImageSize.Height : 32, (tileColumns.Length + 1) * (Font.Height + 4)) + 4);
 				switch (value)
 				{
 					case ExtendedView.Icon: base.View = System.Windows.Forms.View.LargeIcon; break;
@@ -115,17 +115,18 @@ namespace SteepValley.Windows.Forms
 			SortedDictionary<string, ListViewGroup> groups = new SortedDictionary<string, ListViewGroup>(StringComparer.CurrentCultureIgnoreCase);
 			foreach (ListViewItem item in Items)
 			{
-				string key = column < item.SubItems.Count ? item.SubItems[column].Text : "";
-				ListViewGroup g;
-				if (!groups.TryGetValue(key, out g))
-				{
-					g = new ListViewGroup(key, key);
-					groups.Add(key, g);
-				}
-				item.Group = g;
+				string key = ColumnText(item, column);
+				if (!groups.ContainsKey(key)) groups.Add(key, new ListViewGroup(key, key));
 			}
+			// The groups join the list before the rows join them.
 			foreach (ListViewGroup g in groups.Values) Groups.Add(g);
+			foreach (ListViewItem item in Items) item.Group = groups[ColumnText(item, column)];
 			EndUpdate();
+		}
+
+		private static string ColumnText(ListViewItem item, int column)
+		{
+			return column < item.SubItems.Count ? item.SubItems[column].Text : "";
 		}
 
 		/// <summary>Orders the rows by the text of their first column.</summary>
@@ -165,7 +166,9 @@ namespace SteepValley.Windows.Forms
 				return;
 			}
 			Graphics g = e.Graphics;
-			Rectangle r = e.Bounds;
+			// Under Mono e.Bounds can be narrower than the tile; a tile is TileSize wide.
+			Rectangle r = new Rectangle(e.Bounds.Location, TileSize);
+			g.SetClip(r);
 			bool selected = e.Item.Selected;
 			if (selected)
 				g.FillRectangle(SystemBrushes.Highlight, r);
