@@ -411,7 +411,7 @@ namespace MSNBotUI
 			
 			if(res == DialogResult.Yes)
 			{
-				mediator.selectedBot.removeContactFromList(mediator.selectedContact, msnbotplugin.msnbotapp.ImsnBotPlugin.msnlists.AL);
+				mediator.selectedBot.removeContactFromList(mediator.selectedContact, msnbotplugin.msnbotapp.ImsnBotPlugin.msnlists.allowedList);
 			}
 			
 			mediator.tvClicked(mediator.selectedBot, mediator.selectedNode, false); //ici on reclique sur le node de la tv du bot courant pour réafficher la liste de ses contacts...

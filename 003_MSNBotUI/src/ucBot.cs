@@ -425,25 +425,25 @@ namespace MSNBotUI
 					// Each combo index maps to one contactStatus; reordering the combo items
 					// without updating these cases sends the wrong status.
 					case 0:
-						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.CS_ONLINE);
+						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.Online);
 						break;
 					case 1:
-						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.CS_BUSY);
+						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.Busy);
 						break;
 					case 2:
-						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.CS_BRB);
+						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.BRB);
 						break;
 					case 3:
-						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.CS_AWAY);
+						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.Away);
 						break;
 					case 4:
-						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.CS_PHONE);
+						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.Phone);
 						break;
 					case 5:
-						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.CS_LUNCH);
+						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.Lunch);
 						break;
 					case 6:
-						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.CS_OFFLINE);
+						med.selectedBot.changeBotStatus(ImsnBotPlugin.contactStatus.Offline);
 						break;
 				}
 			} 
