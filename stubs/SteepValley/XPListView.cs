@@ -144,30 +144,13 @@ namespace SteepValley.Windows.Forms
 			}
 		}
 
-		protected override void OnDrawColumnHeader(DrawListViewColumnHeaderEventArgs e)
-		{
-			e.DrawDefault = true;
-			base.OnDrawColumnHeader(e);
-		}
-
-		protected override void OnDrawSubItem(DrawListViewSubItemEventArgs e)
-		{
-			e.DrawDefault = true;
-			base.OnDrawSubItem(e);
-		}
-
 		/// <summary>Draws a tile: the large image, then the first column and each of TileColumns, one a line.</summary>
 		protected override void OnDrawItem(DrawListViewItemEventArgs e)
 		{
-			if (view != ExtendedView.Tile)
-			{
-				e.DrawDefault = true;
-				base.OnDrawItem(e);
-				return;
-			}
 			Graphics g = e.Graphics;
-			// Under Mono e.Bounds can be narrower than the tile; a tile is TileSize wide.
-			Rectangle r = new Rectangle(e.Bounds.Location, TileSize);
+			// Under Mono e.Bounds can be narrower than the tile, which is TileSize wide.
+			Rectangle r = new Rectangle(e.Bounds.X, e.Bounds.Y, Math.Max(e.Bounds.Width, TileSize.Width), Math.Max(e.Bounds.Height, TileSize.Height));
+			System.Drawing.Drawing2D.GraphicsState state = g.Save();
 			g.SetClip(r);
 			bool selected = e.Item.Selected;
 			if (selected)
@@ -191,11 +174,14 @@ namespace SteepValley.Windows.Forms
 				Font font = cs != null && cs.Font != null ? cs.Font : Font;
 				Color color = selected ? SystemColors.HighlightText : cs != null ? cs.ForeColor : c == 0 ? ForeColor : SystemColors.GrayText;
 				Rectangle line = new Rectangle(x, y, Math.Max(0, r.Right - x), font.Height);
+				if (cs != null && !selected)
+					using (Brush b = new SolidBrush(cs.BackColor)) g.FillRectangle(b, line);
 				TextRenderer.DrawText(g, e.Item.SubItems[c].Text, font, line, color, TextFormatFlags.Left | TextFormatFlags.SingleLine | TextFormatFlags.EndEllipsis);
 				y += font.Height + 2;
 			}
 			if (e.Item.Focused && selected)
 				ControlPaint.DrawFocusRectangle(g, r);
+			g.Restore(state);
 		}
 	}
 }
