@@ -37,7 +37,8 @@ Public Class BotTests
 
     Private Function connected(ByVal b As Bot) As Bot
         b.connect()
-        Assert.True(Wait.Until(Function() b.IsConnected))
+        ' The plug-in hears of the connection last, once lists, name and spooler are ready.
+        Assert.True(Wait.Until(Function() CType(b.getPluginUserControl(), ImsnBotPlugin).isBotConnected))
         Return b
     End Function
 
@@ -192,6 +193,29 @@ Public Class BotTests
     End Sub
 
     <Fact>
+    Public Sub ProxySettingsAreUsedToReachTheServer()
+        Using proxy As New TestProxy
+            Dim b As Bot = newBot()
+            b.proxyHost = "localhost"
+            b.proxyPort = proxy.Port
+            b.proxyUsername = "socksuser"
+            b.proxyPassword = "sockspass"
+            b.webProxyHost = "localhost"
+            b.webProxyPort = proxy.Port
+            b.webProxyUsername = "webuser"
+            b.webProxyPassword = "webpass"
+            For Each type As Bot.proxyTypes In {Bot.proxyTypes.Socks5Only, Bot.proxyTypes.Socks4andHTTP, Bot.proxyTypes.HTTPOnly}
+                b.proxyType = type
+                b.proxyEnabled = True
+                connected(b)
+                b.disconnect()
+                Assert.True(Wait.Until(Function() Not b.IsConnected))
+            Next
+            Assert.Equal({"socks5 socksuser:sockspass", "socks4 socksuser", "http webuser:webpass"}, proxy.Seen)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswordRaisesAuthenticationError()
         Dim b As Bot = newBot("wrong")
         Dim failed As Boolean
@@ -224,8 +248,7 @@ Public Class BotTests
         Dim again As New MSNServer.Server(Path.Combine(appPath, "accounts.txt"))
         again.Start(port)
         Try
-            Assert.True(Wait.Until(Function() b.IsConnected, 30))
-            Assert.Equal(2, b.forwardList.Count)
+            Assert.True(Wait.Until(Function() b.IsConnected And b.forwardList.Count = 2, 30))
         Finally
             b.autoReconnect = False
             b.disconnect()
