@@ -27,7 +27,7 @@ namespace MSNBotUI
 			InitializeComponent();
 			// Name and version come from the program's own assembly.
 			lblNom.Text = Application.ProductName;
-			lblVersion.Text = lblVersion.Text + " " + Application.ProductVersion;
+			lblVersion.Text = lblVersion.Text + " " + typeof(frmAPropos).Assembly.GetName().Version;
 		}
 
 		/// <summary>
