@@ -398,7 +398,7 @@ Public Class NSMessageHandler
                     p = line.Split(New Char() {" "c}, 3)
                     pMessenger.messageArrived(contactOf(p(1)), If(p.Length > 2, p(2), ""))
                 Case "ERR" ' ERR code name request
-                    If Not pSignedIn And p(1) = "911" Then
+                    If Not pSignedIn And p.Length > 3 AndAlso p(3) = "LOGIN" Then
                         RaiseEvent AuthenticationError(Me, New ExceptionEventArgs(New UnauthorizedAccessException("Authentication failed for " & pMessenger.Credentials.Account)))
                     Else
                         RaiseEvent ServerErrorReceived(Me, New MSNErrorEventArgs(CType(CInt(p(1)), MSNError)))

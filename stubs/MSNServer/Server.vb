@@ -185,14 +185,15 @@ Public Class Server
             End If
             Dim a As Account = s.Account
             Dim target As Account = Nothing
-            If p.Length > 2 Then target = find(p(If(cmd = "ADD" Or cmd = "REM", 2, 1)).ToLowerInvariant())
+            If p.Length > 2 And (cmd = "ADD" Or cmd = "REM") Then target = find(p(2).ToLowerInvariant())
+            If p.Length > 1 And cmd <> "ADD" And cmd <> "REM" Then target = find(p(1).ToLowerInvariant())
             Select Case cmd
                 Case "LOGIN" ' LOGIN mail password
-                    If p.Length < 3 Then
+                    If p.Length < 2 Then
                         fail(s, 300, "MissingRequiredField", "LOGIN")
                     ElseIf a IsNot Nothing Then
                         fail(s, 207, "AlreadyLoggedIn", "LOGIN")
-                    ElseIf target Is Nothing OrElse target.Password <> line.Trim().Split(New Char() {" "c}, 3)(2) Then
+                    ElseIf target Is Nothing OrElse p.Length < 3 OrElse target.Password <> line.Trim().Split(New Char() {" "c}, 3)(2) Then
                         fail(s, 911, "AuthenticationFailed", "LOGIN " & p(1))
                     Else
                         login(s, target)
@@ -221,17 +222,14 @@ Public Class Server
                 Case "CALL", "MSG" ' CALL mail / MSG mail text
                     If p.Length < 2 OrElse (cmd = "MSG" And p.Length < 3) Then
                         fail(s, 200, "SyntaxError", line)
-                    ElseIf find(p(1).ToLowerInvariant()) Is Nothing Then
+                    ElseIf target Is Nothing Then
                         fail(s, 205, "InvalidUser", line)
+                    ElseIf visible(target, a.Mail) = "FLN" Then
+                        fail(s, 217, "UserNotOnline", line)
+                    ElseIf cmd = "CALL" Then
+                        s.Send("JOIN " & target.Mail & " " & target.Name)
                     Else
-                        target = find(p(1).ToLowerInvariant())
-                        If visible(target, a.Mail) = "FLN" Then
-                            fail(s, 217, "UserNotOnline", line)
-                        ElseIf cmd = "CALL" Then
-                            s.Send("JOIN " & target.Mail & " " & target.Name)
-                        Else
-                            tell(target, "MSG " & a.Mail & " " & line.Trim().Split(New Char() {" "c}, 3)(2))
-                        End If
+                        tell(target, "MSG " & a.Mail & " " & line.Trim().Split(New Char() {" "c}, 3)(2))
                     End If
                 Case "OUT"
                     s.Send("OUT")

@@ -114,6 +114,21 @@ Public Class BotTests
     End Sub
 
     <Fact>
+    Public Sub ContactPresenceReachesTheBot()
+        Dim b As Bot = connected(newBot())
+        Dim seen As New List(Of String)
+        AddHandler b.contactOnline, Sub(s, c) seen.Add("online " & c.Email)
+        AddHandler b.statusChange, Sub(s, c, st) seen.Add(st.ToString() & " " & c.Email)
+        AddHandler b.contactOffline, Sub(s, c) seen.Add("offline " & c.Email)
+        Dim bob As New LineClient(port, "bob@localhost", "bob")
+        bob.Send("STATUS BSY")
+        Assert.True(Wait.Until(Function() b.forwardList("bob@localhost").Status = ImsnBotPlugin.contactStatus.Busy))
+        bob.Dispose()
+        Assert.True(Wait.Until(Function() seen.Contains("Offline bob@localhost")))
+        Assert.Equal({"online bob@localhost", "Online bob@localhost", "Busy bob@localhost", "offline bob@localhost", "Offline bob@localhost"}, seen)
+    End Sub
+
+    <Fact>
     Public Sub ContactMessageReachesTheBotAndTheAnswerComesBack()
         Using alice As New LineClient(port, "alice@localhost", "alice")
             Dim b As Bot = newBot()
