@@ -294,9 +294,13 @@ Public Class NSMessageHandler
     End Sub
 
     Friend Sub signOff(ByVal sayGoodbye As Boolean)
-        Dim wasSignedIn As Boolean = pSignedIn
+        ' Taken and cleared at once: the server answers OUT with OUT on the reading thread.
+        Dim wasSignedIn As Boolean
+        SyncLock pOwner
+            wasSignedIn = pSignedIn
+            lost()
+        End SyncLock
         If wasSignedIn And sayGoodbye Then Send("OUT")
-        lost()
         pProcessor.close()
         If wasSignedIn Then RaiseEvent SignedOff(Me, New SignedOffEventArgs)
     End Sub
