@@ -410,8 +410,10 @@ namespace MSNBotUI
 		private void ucBot_Paint(object sender, System.Windows.Forms.PaintEventArgs e)
 		{
 			// Every repaint re-runs the Enter logic, so the labels, combo and enabled flags are
-			// rebuilt from the selected bot each time the control is painted.
-			this.ucBot_Enter(sender,null);
+			// rebuilt from the selected bot each time the control is painted; not while the status
+			// is being chosen, since under Mono the closing drop-down repaints the panel.
+			if(!this.comboStatut.Focused)
+				this.ucBot_Enter(sender,null);
 		}
 
 		private void btnValider_Click(object sender, System.EventArgs e)
