@@ -947,10 +947,14 @@ namespace MSNBotUI
 			// Proxy SOCKS
 			txtProxyIP.Text = med.selectedBot.proxyHost.ToString();
 			txtProxyPort.Text = med.selectedBot.proxyPort.ToString();
+			txtUserName.Text = med.selectedBot.proxyUsername;
+			txtPass.Text = med.selectedBot.proxyPassword;
 
 			// Proxy HTTP
 			txtHTTPProxyIP.Text = med.selectedBot.webProxyHost.ToString();
 			txtHTTPProxyPort.Text = med.selectedBot.webProxyPort.ToString();
+			txtHTTPProxyUserName.Text = med.selectedBot.webProxyUsername;
+			txtHTTPProxyPassword.Text = med.selectedBot.webProxyPassword;
 
 			// Setting Checked here can raise cbProxyEnable_CheckedChanged, which runs the same
 			// layout steps; this branch then repeats them so the result is the same either way.
