@@ -2433,6 +2433,8 @@ Public Class msnbot
                If pConnected = True Then
 
                    pOwner.Name = newDisplayName
+                   ' Kept at once, so a save that follows carries the new name.
+                   pDisplayName = newDisplayName
                    pPlugin.displayName = pOwner.Name
 
                Else
