@@ -689,8 +689,9 @@ namespace MSNBotUI
 		/// </summary>
 		private void menuSDK_Click(object sender, System.EventArgs e)
 		{
-			// Process.Start opens the help file with the program Windows links to .chm files.
-			System.Diagnostics.Process.Start(Application.StartupPath + "\\SDK\\documentation.chm");
+			// xdg-open opens the help file with the program the desktop links to .chm files (Mono
+			// cannot shell-open a document itself).
+			System.Diagnostics.Process.Start("xdg-open", "\"" + Application.StartupPath + "/SDK/documentation.chm\"");
 		}
 
 		/// <summary>
