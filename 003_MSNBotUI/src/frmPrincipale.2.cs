@@ -188,9 +188,9 @@ namespace MSNBotUI
 		/// </summary>
 		private void cmNotify_Popup(object sender, System.EventArgs e)
 		{
-			// Only the Maximized state counts as open, because both open paths maximize the
-			// window. Any other state offers Open.
-			if(this.WindowState == FormWindowState.Maximized)
+			// A shown window that is not minimized counts as open (Mono reads a maximized window
+			// back as Normal). A hidden or minimized one offers Open.
+			if(this.Visible && this.WindowState != FormWindowState.Minimized)
 			{
 				cmNotify.MenuItems[0].Enabled = false; //Ouvrir
 				cmNotify.MenuItems[1].Enabled = true; //Reduire
