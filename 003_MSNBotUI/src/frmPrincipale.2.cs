@@ -361,10 +361,10 @@ namespace MSNBotUI
 				}
 				
 				appli.mb.deleteBot(mediator.selectedBot.Name); //suppresion du bot
-				InitializeTreeView(); //actualisation de l'arbre
-				// This still uses mediator.selectedBot after deleteBot to get the name of the log
-				// file to remove.
+				// The log file is removed before the tree is rebuilt: selecting its first node
+				// makes another bot mediator.selectedBot.
 				File.Delete(Application.StartupPath + "\\logs\\" + mediator.selectedBot.Name + ".log"); //suppression du fichier log associe au bot
+				InitializeTreeView(); //actualisation de l'arbre
 				
 				appli.mb.botEnumerator.Reset();
 				// After deletion, the first remaining bot is selected, which raises AfterSelect
