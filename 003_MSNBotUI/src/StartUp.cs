@@ -70,7 +70,10 @@ namespace MSNBotUI
 				Process[] psList=Process.GetProcesses();
 				foreach(Process p in psList)
 				{
-					if(cp.Id!=p.Id && cp.ProcessName==p.ProcessName)
+					// A process that ends during the scan has no name left to read: it is passed over.
+					string name;
+					try{name=p.ProcessName;}catch(InvalidOperationException){continue;}
+					if(cp.Id!=p.Id && cp.ProcessName==name)
 					{
 						MessageBox.Show("This application is already running");
 						Environment.Exit(0);
