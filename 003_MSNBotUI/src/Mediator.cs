@@ -387,7 +387,7 @@ namespace MSNBotUI
 			{
 				// The path depends on the selectedBot property, so tvClicked must have set it
 				// before this runs. A missing file leaves the list empty.
-				string path=System.Windows.Forms.Application.StartupPath+"\\logs\\"+selectedBot.Name+".log";			
+				string path=System.Windows.Forms.Application.StartupPath+"\\logs\\"+selectedBot.Name.ToLower()+".log";			
 				if(File.Exists(path))
 				{
 					sr=new StreamReader(path);

@@ -363,7 +363,7 @@ namespace MSNBotUI
 				appli.mb.deleteBot(mediator.selectedBot.Name); //suppresion du bot
 				// The log file is removed before the tree is rebuilt: selecting its first node
 				// makes another bot mediator.selectedBot.
-				File.Delete(Application.StartupPath + "\\logs\\" + mediator.selectedBot.Name + ".log"); //suppression du fichier log associe au bot
+				File.Delete(Application.StartupPath + "\\logs\\" + mediator.selectedBot.Name.ToLower() + ".log"); //suppression du fichier log associe au bot
 				InitializeTreeView(); //actualisation de l'arbre
 				
 				appli.mb.botEnumerator.Reset();
@@ -475,7 +475,7 @@ namespace MSNBotUI
 		{
 			// Only the selected bot's log file is removed. The next event of that bot creates a
 			// new one.
-			File.Delete(Application.StartupPath + "\\logs\\" + mediator.selectedBot.Name + ".log");
+			File.Delete(Application.StartupPath + "\\logs\\" + mediator.selectedBot.Name.ToLower() + ".log");
 			
 			lvLogs.Items.Clear();
 		}
@@ -748,8 +748,8 @@ namespace MSNBotUI
 		{
 			
 			// Append mode creates the file if it is missing, but not the logs folder. Each bot has
-			// its own file, named after the bot.
-			StreamWriter monStreamW = new StreamWriter(Application.StartupPath + "\\logs\\" + botName + ".log", true);
+			// its own file, named after the bot in lower case, the form the registry gives back.
+			StreamWriter monStreamW = new StreamWriter(Application.StartupPath + "\\logs\\" + botName.ToLower() + ".log", true);
 			
 			string[] heureEnSec;
 			string tm = (DateTime.Now.TimeOfDay.ToString());

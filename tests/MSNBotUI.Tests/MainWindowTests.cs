@@ -137,7 +137,7 @@ namespace MSNBotUI.Tests
 
 		static string Log(string bot)
 		{
-			return Application.StartupPath + "/logs/" + bot + ".log";
+			return Application.StartupPath + "/logs/" + bot.ToLower() + ".log";
 		}
 
 		static string[] LogLines(string bot)
@@ -254,10 +254,11 @@ namespace MSNBotUI.Tests
 		[Fact]
 		public void LogsNodeListsTheLogAndClearsIt()
 		{
-			NewBot("logbot");
-			File.WriteAllLines(Log("logbot"), new[] { "12/15/2026\t10:00:00\tConnection successful\t0", "12/15/2026\t10:01:00\tAuthentication error\t2" });
+			// named as the wizard names it; the registry gives it back as "log bot"
+			NewBot("Log Bot");
+			File.WriteAllLines(Log("log bot"), new[] { "12/15/2026\t10:00:00\tConnection successful\t0", "12/15/2026\t10:01:00\tAuthentication error\t2" });
 			Window();
-			Select("logbot", 6);
+			Select("Log Bot", 6);
 			MyListView logs = Field<MyListView>("lvLogs");
 			Assert.Equal(2, logs.Items.Count);
 			Assert.Equal("10:01:00", logs.Items[1].SubItems[1].Text);
@@ -265,7 +266,7 @@ namespace MSNBotUI.Tests
 			Assert.Equal(2, logs.Items[1].ImageIndex);
 			Click("llEffacerLogs_LinkClicked");
 			Assert.Empty(logs.Items);
-			Assert.False(File.Exists(Log("logbot")));
+			Assert.False(File.Exists(Log("log bot")));
 		}
 
 		[Fact]
