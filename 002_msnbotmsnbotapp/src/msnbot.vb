@@ -205,8 +205,10 @@ Public Class msnbot
                        botAutoRECO = botKey.GetValue("AutoReconnect")
 
                        'Load proxy configuration
-                       botProxyHost = botKey.GetValue("ProxyHost")
-                       botProxyWebHost = botKey.GetValue("WebProxyHost")
+                       ' A missing host is read as "", since the hosts are later written back with
+                       ' ToString.
+                       botProxyHost = botKey.GetValue("ProxyHost", "")
+                       botProxyWebHost = botKey.GetValue("WebProxyHost", "")
                        botProxyPort = botKey.GetValue("ProxyPort")
                        botProxyWebPort = botKey.GetValue("WebProxyPort")
 
@@ -2628,12 +2630,14 @@ Public Class msnbot
                    ' Join blocks the caller, which is the spooler thread, until survive()
                    ' returns. The spooler therefore sends one message at a time.
                    WaitThread.Join()
+                   pTimer.Dispose()
 
                End Sub
 
                ''' <summary>Sub wait for the end of conversation to avoid garbage collector call</summary>
                Private Sub survive()
-                   ' Polls every 50 ms. Only ContactJoined changes pCounter.
+                   ' Polls every 50 ms. ContactJoined, or the timer when no one joins, changes
+                   ' pCounter.
                    While pCounter = 1
                        System.Threading.Thread.Sleep(50)
                    End While
@@ -2641,7 +2645,8 @@ Public Class msnbot
 
                ''' <summary>Handler of internal timer trigger</summary>
                Private Sub pTimer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles pTimer.Elapsed
-                   System.Threading.Thread.CurrentThread.Abort()
+                   ' A contact who has not joined by now never will: end the wait.
+                   pCounter = 0
                End Sub
 
                Private Sub pSB_ContactJoined(ByVal sender As Object, ByVal e As XihSolutions.DotMSN.ContactEventArgs) Handles pSB.ContactJoined
@@ -2693,7 +2698,8 @@ Public Class msnbot
 
                Public Sub New()
                    pEnabled = False
-                   fifoList = New Queue
+                   ' Plug-in and event threads push while the spooler thread dequeues.
+                   fifoList = Queue.Synchronized(New Queue)
                End Sub
 
                Public Sub push(ByVal sMessage As spooledMessage)

@@ -405,6 +405,13 @@ Public Class NSMessageHandler
                     If Not pSignedIn And p.Length > 3 AndAlso p(3) = "LOGIN" Then
                         RaiseEvent AuthenticationError(Me, New ExceptionEventArgs(New UnauthorizedAccessException("Authentication failed for " & pMessenger.Credentials.Account)))
                     Else
+                        ' A refused CALL: no one joins the conversation that waited for it.
+                        If p.Length > 4 AndAlso p(3) = "CALL" Then
+                            SyncLock pJoins
+                                Dim i As Integer = pJoins.FindIndex(Function(j) j.Key = p(4).ToLowerInvariant())
+                                If i >= 0 Then pJoins.RemoveAt(i)
+                            End SyncLock
+                        End If
                         RaiseEvent ServerErrorReceived(Me, New MSNErrorEventArgs(CType(CInt(p(1)), MSNError)))
                     End If
                 Case "OUT"

@@ -24,6 +24,7 @@ namespace MSNBotUI.Tests
 			StartUp appli = Ui.Start();
 			appli.passLogin = "admin";
 			appli.mb.loadConfiguration("admin");
+			string caption = null;
 			Ui.WithDialog(f =>
 			{
 				Ui.Find<XPTextBox>(f, "txtMail").Text = "gone@example.com";
@@ -39,13 +40,22 @@ namespace MSNBotUI.Tests
 				Ui.Find<XPTextBox>(f, "txtPass").Text = "secret";
 				Ui.Find<Button>(f, "btnSuivant").PerformClick();
 				Ui.Find<XPTextBox>(f, "txtIP").Text = "127.0.0.1";
+				Ui.Find<XPTextBox>(f, "txtPort").Text = "port";
+				caption = Ui.ClickAndClose(f, "btnSuivant");
 				Ui.Find<XPTextBox>(f, "txtPort").Text = "1863";
 				Ui.Find<Button>(f, "btnSuivant").PerformClick();
 				Ui.Find<XPTextBox>(f, "txtNom").Text = "wizardbot";
 				Ui.Find<XPTextBox>(f, "txtNomAff").Text = "Wizard";
 				Ui.Find<Button>(f, "btnSuivant").PerformClick();
+				// with no plug-in to pick, finishing asks for one
+				ListBox plugins = Ui.Find<ListBox>(f, "lstPlugins");
+				plugins.Items.Clear();
+				Assert.Equal("No plug-in", Ui.ClickAndClose(f, "btnTerminer"));
+				plugins.Items.Add("defaultPlugin");
+				plugins.SelectedIndex = 0;
 				Ui.Find<Button>(f, "btnTerminer").PerformClick();
 			}, () => new frmAjoutBot().ShowDialog());
+			Assert.Equal("Invalid port", caption);
 			Assert.True(appli.botAdded);
 
 			// The next start reads the bot back, its password under the login's key.
@@ -55,6 +65,36 @@ namespace MSNBotUI.Tests
 			Assert.Equal(1863, b.botPort);
 			Assert.Null(Ui.Bot(appli.mb, "#BotUnderConstruction#"));
 			appli.mb.deleteBot("wizardbot");
+		}
+
+		[Fact]
+		public void AStoredBotWithoutAWebProxyHostIsLoadedAndSavedAgain()
+		{
+			StartUp appli = Ui.Start();
+			appli.mb.loadConfiguration("admin");
+			appli.mb.addBot();
+			msnbot.msnbotapp.msnbot.bot b = appli.mb.getLastBot();
+			b.Name = "older";
+			b.setOwner("older@example.com", "botpass");
+			b.setConnection("127.0.0.1", 1863);
+			b.setPlugin("defaultPlugin");
+			b.modifyDisplayName("Older");
+			b.webProxyHost = b.webProxyUsername = b.webProxyPassword = "";
+			b.proxyHost = b.proxyUsername = b.proxyPassword = "";
+			appli.mb.saveConfiguration("admin");
+			using (Microsoft.Win32.RegistryKey k = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Lanlavia Technology\bots\older", true))
+				k.DeleteValue("WebProxyHost");
+
+			appli = Ui.Start();
+			bool loaded = false;
+			System.Exception error = null;
+			appli.mb.configurationLoaded += () => loaded = true;
+			appli.mb.fatalError += ex => error = ex;
+			appli.mb.loadConfiguration("admin");
+			appli.mb.saveConfiguration("admin");
+			appli.mb.deleteBot("older");
+			Assert.True(loaded);
+			Assert.Null(error);
 		}
 
 		[Fact]

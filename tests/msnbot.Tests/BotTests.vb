@@ -144,6 +144,26 @@ Public Class BotTests
     End Sub
 
     <Fact>
+    Public Sub AMessageToAContactWhoNeverJoinsDoesNotHoldBackTheNextOne()
+        Using alice As New LineClient(port, "alice@localhost", "alice")
+            Dim b As Bot = connected(newBot())
+            Dim errors As New List(Of ImsnBotPlugin.errorMessage)
+            AddHandler b.errorReceived, Sub(s, err) errors.Add(err)
+            Assert.True(Wait.Until(Function() b.forwardList("alice@localhost").Status = ImsnBotPlugin.contactStatus.Online))
+            b.sendMessage("alice@localhost", "first")
+            b.sendMessage("alice@localhost", "unanswered")
+            Assert.True(alice.Received("MSG bot@localhost first"))
+            ' hidden when the second conversation opens: the server refuses it, alice never joins
+            alice.Send("STATUS HDN")
+            Assert.True(Wait.Until(Function() errors.Count >= 1))
+            alice.Send("STATUS NLN")
+            Assert.True(Wait.Until(Function() b.forwardList("alice@localhost").Status = ImsnBotPlugin.contactStatus.Online))
+            b.sendMessage("alice@localhost", "next")
+            Assert.True(alice.Received("MSG bot@localhost next", 20))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StatusAndDisplayNameReachTheContact()
         Using alice As New LineClient(port, "alice@localhost", "alice")
             Dim b As Bot = connected(newBot())
@@ -199,7 +219,8 @@ Public Class BotTests
         Dim errors As New List(Of ImsnBotPlugin.errorMessage)
         AddHandler b.errorReceived, Sub(s, err) errors.Add(err)
         b.addContact("nobody@localhost")
-        Assert.True(Wait.Until(Function() errors.Count >= 1))
+        ' refused twice: on the forward and on the allowed list
+        Assert.True(Wait.Until(Function() errors.Count >= 2))
         Assert.Equal(ImsnBotPlugin.errorMessage.Invalid_user, errors(0))
         errors.Clear()
         b.changeBotStatus(ImsnBotPlugin.contactStatus.Online)
