@@ -381,8 +381,8 @@ namespace MSNBotUI
 			StreamReader sr=null;
 			// Each log line must have at least four tab-separated fields, the fourth being an
 			// integer image index. For example, "a\tb\tc\t2" gives an item with columns a, b, c
-			// and image 2. A shorter line or a non-numeric fourth field throws, which shows the
-			// error and ends the process.
+			// and image 2. A shorter line or a non-numeric fourth field is passed over; a read
+			// error shows the error and ends the process.
 			try
 			{
 				// The path depends on the selectedBot property, so tvClicked must have set it
@@ -395,7 +395,10 @@ namespace MSNBotUI
 					while((line=sr.ReadLine())!=null)
 					{
 						string[] tab=(line as string).Split('\t');
-						XPListViewItem lItem=new XPListViewItem(new string[]{tab[0],tab[1],tab[2]},Convert.ToInt32(tab[3]));
+						int image;
+						if(tab.Length<4 || !int.TryParse(tab[3],out image))
+							continue;
+						XPListViewItem lItem=new XPListViewItem(new string[]{tab[0],tab[1],tab[2]},image);
 						lvLogs.Items.Add(lItem);
 					}
 					sr.Close();

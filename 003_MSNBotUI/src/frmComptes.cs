@@ -53,6 +53,10 @@ namespace MSNBotUI
                 {
                     components.Dispose();
                 }
+                // The panels not shown at the close are no longer children of the form.
+                ucU.Dispose();
+                ucNomAdmin.Dispose();
+                ucPassword.Dispose();
             }
             base.Dispose( disposing );
         }

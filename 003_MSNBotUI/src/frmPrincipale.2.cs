@@ -432,6 +432,7 @@ namespace MSNBotUI
 				iconInputBox,
 				"",
 				null);
+			iconInputBox.Dispose();
 			
 			if(res.OK)
 			{
@@ -493,6 +494,7 @@ namespace MSNBotUI
 				iconInputBox,
 				"",
 				null);
+			iconInputBox.Dispose();
 			
 			if(res.OK)
 			{
@@ -514,6 +516,7 @@ namespace MSNBotUI
 				resources.GetString("inputBoxPlugin.Text"), 
 				resources.GetString("inputBoxPlugin.Title"), 
 				iconPluginInputBox);
+			iconPluginInputBox.Dispose();
 			
 			if(resPlugin.OK)
 			{

@@ -410,9 +410,10 @@ namespace MSNBotUI
 		private void ucBot_Paint(object sender, System.Windows.Forms.PaintEventArgs e)
 		{
 			// Every repaint re-runs the Enter logic, so the labels, combo and enabled flags are
-			// rebuilt from the selected bot each time the control is painted; not while the status
-			// is being chosen, since under Mono the closing drop-down repaints the panel.
-			if(!this.comboStatut.Focused)
+			// rebuilt from the selected bot each time the control is painted; not while the user
+			// works in the panel, so a status or display name not yet saved stays (under Mono the
+			// closing drop-down repaints the panel too).
+			if(!this.ContainsFocus)
 				this.ucBot_Enter(sender,null);
 		}
 

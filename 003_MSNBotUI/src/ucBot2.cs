@@ -314,15 +314,15 @@ namespace MSNBotUI
 
 		private void btnSuivant_Click(object sender, System.EventArgs e)
 		{
+			int port;
 			if(txtIP.Text=="" || txtPort.Text=="")
 				MessageBox.Show(resources.GetString("msgBoxFields.Text"),resources.GetString("msgBoxFields.Title"),MessageBoxButtons.OK, MessageBoxIcon.Warning);
+			else if(!int.TryParse(txtPort.Text,out port))
+				MessageBox.Show(resources.GetString("msgBoxPort.Text"),resources.GetString("msgBoxPort.Title"),MessageBoxButtons.OK, MessageBoxIcon.Warning);
 			else
 			{
 				msnbot.msnbotapp.msnbot.bot bot = appli.mb.getLastBot();
-				// Convert.ToInt32 throws FormatException for non-numeric text and
-				// OverflowException past the Int32 range; the check above only rejects empty
-				// fields, so input like "abc" or whitespace reaches this call uncaught.
-				bot.setConnection(txtIP.Text,System.Convert.ToInt32(txtPort.Text));
+				bot.setConnection(txtIP.Text,port);
 				Control parent = this.Parent;
 				// Removes the control at index 0 on the assumption that it is this step; it only
 				// works while this control is the parent's first child.

@@ -425,9 +425,9 @@ namespace MSNBotUI
 
             foreach (Char c in charArray)
             {
-                // This tests the whole name, not the current character, so only a name of exactly
-                // one space is refused. Spaces inside a longer name pass.
-                if ((name == " "))
+                // This tests the whole name, not the current character, so a name made only of
+                // spaces is refused. Spaces inside a longer name pass.
+                if ((name.Trim() == ""))
                 {
                     return false;
                 }

@@ -14,6 +14,7 @@ namespace MSNBotUI{
         private System.Windows.Forms.ListBox lstPlugins;
         private System.Windows.Forms.Label lblPlugin;
         StartUp appli;
+        private System.Resources.ResourceManager resources;
         private SteepValley.Windows.Forms.ThemedControls.XPTaskPanel xpTaskPanel1;
         /// <summary>
         /// Variable nécessaire au concepteur.
@@ -25,6 +26,7 @@ namespace MSNBotUI{
             // Cet appel est requis par le Concepteur Windows Form.
             InitializeComponent();
             appli=StartUp.getInstance();            
+            resources=new System.Resources.ResourceManager(typeof(ucBot4));
         }
         /// <summary>
         /// Nettoyage des ressources utilisées.
@@ -234,6 +236,11 @@ namespace MSNBotUI{
             // earlier wizard pages must already have created it.
             msnbot.msnbotapp.msnbot.bot b=appli.mb.getLastBot();
 
+            if(lstPlugins.SelectedItem==null)
+            {
+                MessageBox.Show(resources.GetString("msgBoxPlugin.Text"),resources.GetString("msgBoxPlugin.Title"),MessageBoxButtons.OK, MessageBoxIcon.Warning);
+                return;
+            }
             //on assigne le plugin au bot
             b.setPlugin((string)lstPlugins.SelectedItem.ToString());
             //on met a jour les parametre du bot
@@ -283,7 +290,7 @@ namespace MSNBotUI{
             }
 
             // Preselecting the first plugin only when the list is non-empty; with no plugins
-            // nothing is selected, and finishing would then fail on SelectedItem.
+            // nothing is selected, and finishing asks for one.
             if(lstPlugins.Items.Count>0)
             {
                 lstPlugins.SelectedIndex=0;

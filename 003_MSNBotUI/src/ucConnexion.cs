@@ -851,14 +851,12 @@ namespace MSNBotUI
 				comboProxyType.Visible = true;
 
 				// None means no proxy type has been chosen yet, so the current combo selection is
-				// kept and only the display is refreshed; otherwise assigning SelectedItem raises
-				// SelectedIndexChanged, which calls modifyProxy itself.
+				// kept. Assigning SelectedItem raises SelectedIndexChanged only when the index
+				// changes, so modifyProxy is called below either way to show the fields and picture.
 				if (med.selectedBot.proxyType != bot.proxyTypes.None) {
 					comboProxyType.SelectedItem = med.selectedBot.proxyType;
 				}
-				else {
-					modifyProxy();
-				}
+				modifyProxy();
 
 				// 312+288 equals the 600 used on Enter, and 312+72 equals 384; both handlers must
 				// keep these positions in step.
@@ -869,7 +867,9 @@ namespace MSNBotUI
 				hideAllProxyFields();
 
 				// Shows the direct-connection diagram from the embedded resources; the resource
-				// name must match the file's default namespace and name.
+				// name must match the file's default namespace and name. The picture it replaces
+				// is released.
+				if (pictureBox.Image != null) pictureBox.Image.Dispose();
 				Image i = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.direct.png"));
 				pictureBox.Image = i ;
 
@@ -879,6 +879,12 @@ namespace MSNBotUI
 
 		private void btnValider_Click(object sender, System.EventArgs e)
 		{
+			// The ports shown for the chosen type must be whole numbers, or nothing is saved.
+			int port;
+			if (cbProxyEnable.Checked && ((txtProxyPort.Visible && !int.TryParse(txtProxyPort.Text, out port)) || (txtHTTPProxyPort.Visible && !int.TryParse(txtHTTPProxyPort.Text, out port)))) {
+				MessageBox.Show(resources.GetString("msgBoxPort.Text"), resources.GetString("msgBoxPort.Title"), MessageBoxButtons.OK, MessageBoxIcon.Warning);
+				return;
+			}
 			med.selectedBot.autoReconnect = cbReco.Checked;
 			if (cbProxyEnable.Checked) {
 				// Matches on the enum name via ToString(), so each case label must equal a
@@ -922,8 +928,7 @@ namespace MSNBotUI
 
 		private void saveHTTPProxy() {
 			med.selectedBot.webProxyHost = txtHTTPProxyIP.Text;
-			// Convert.ToInt32 throws on empty or non-numeric text and nothing here catches it, so
-			// a blank port field aborts the save before saveConfiguration runs.
+			// btnValider_Click has checked that the port is a whole number.
 			med.selectedBot.webProxyPort = Convert.ToInt32(txtHTTPProxyPort.Text);
 			med.selectedBot.webProxyUsername = txtHTTPProxyUserName.Text;
 			med.selectedBot.webProxyPassword = txtHTTPProxyPassword.Text;
@@ -931,8 +936,7 @@ namespace MSNBotUI
 
 		private void saveSOCKSProxy() {
 			med.selectedBot.proxyHost = txtProxyIP.Text;
-			// Same rule as the HTTP port: the text must parse as an int, or the click handler
-			// stops before anything is saved.
+			// Same rule as the HTTP port: btnValider_Click has checked it.
 			med.selectedBot.proxyPort = Convert.ToInt32(txtProxyPort.Text);
 			med.selectedBot.proxyUsername = txtUserName.Text;
 			med.selectedBot.proxyPassword = txtPass.Text;
@@ -975,6 +979,7 @@ namespace MSNBotUI
 				comboProxyType.Visible = false;
 				hideAllProxyFields();
 
+				if (pictureBox.Image != null) pictureBox.Image.Dispose();
 				Image i = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.direct.png"));
 				pictureBox.Image = i ;
 
@@ -992,6 +997,8 @@ namespace MSNBotUI
 				// Skips all updates while the combo is hidden, so selection changes made with the
 				// proxy off leave the fields and picture untouched.
 				if (comboProxyType.Visible) {
+					// The picture replaced below is released.
+					if (pictureBox.Image != null) pictureBox.Image.Dispose();
 					// Case labels are compared against the enum's name text, so renaming a
 					// bot.proxyTypes member silently stops the picture and fields from switching.
 					switch (comboProxyType.SelectedItem.ToString()) {

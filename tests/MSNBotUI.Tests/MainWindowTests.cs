@@ -256,7 +256,8 @@ namespace MSNBotUI.Tests
 		{
 			// named as the wizard names it; the registry gives it back as "log bot"
 			NewBot("Log Bot");
-			File.WriteAllLines(Log("log bot"), new[] { "12/15/2026\t10:00:00\tConnection successful\t0", "12/15/2026\t10:01:00\tAuthentication error\t2" });
+			// a line cut short is passed over
+			File.WriteAllLines(Log("log bot"), new[] { "12/15/2026\t10:00:00\tConnection successful\t0", "12/15/2026\t10:00:30", "12/15/2026\t10:01:00\tAuthentication error\t2" });
 			Window();
 			Select("Log Bot", 6);
 			MyListView logs = Field<MyListView>("lvLogs");

@@ -84,7 +84,11 @@ namespace MSNBotUI.Tests
 				status.SelectedIndex = 1;
 				// the drop-down closing repaints the panel under Mono: the choice stays
 				uc.Refresh();
-				Ui.Find<XPTextBox>(uc, "txtDisplayName").Text = "Panel Bot";
+				XPTextBox name = Ui.Find<XPTextBox>(uc, "txtDisplayName");
+				name.Focus();
+				name.Text = "Panel Bot";
+				// nor does a repaint undo the name or the status before they are saved
+				uc.Refresh();
 				Ui.Find<Button>(uc, "btnValider").PerformClick();
 				Assert.True(Until(() => { lock (seen) return seen.Contains("PRESENCE bot@localhost BSY Panel Bot"); }));
 
@@ -115,9 +119,13 @@ namespace MSNBotUI.Tests
 					Ui.Find<CheckBox>(uc, "cbProxyEnable").Checked = true;
 					Ui.Find<ComboBox>(uc, "comboProxyType").SelectedItem = Bot.proxyTypes.Socks4andHTTP;
 					string[] fields = { "txtProxyIP", "txtProxyPort", "txtUserName", "txtPass", "txtHTTPProxyIP", "txtHTTPProxyPort", "txtHTTPProxyUserName", "txtHTTPProxyPassword" };
-					string[] values = { "socks.example", "1080", "su", "sp", "web.example", "8080", "hu", "hp" };
+					string[] values = { "socks.example", "1080", "su", "sp", "web.example", "", "hu", "hp" };
 					for (int i = 0; i < fields.Length; i++)
 						Ui.Find<XPTextBox>(uc, fields[i]).Text = values[i];
+					// a port left blank is asked for, and nothing is saved
+					Assert.Equal("Invalid port", Ui.ClickAndClose(uc, "btnValider"));
+					Assert.False(b.proxyEnabled);
+					Ui.Find<XPTextBox>(uc, "txtHTTPProxyPort").Text = "8080";
 					Assert.NotNull(Ui.ClickAndClose(uc, "btnValider"));
 					// applied to the messenger: the type is read back from its settings
 					Assert.Equal(Bot.proxyTypes.Socks4andHTTP, b.proxyType);
@@ -136,6 +144,10 @@ namespace MSNBotUI.Tests
 					uc.Focus();
 					Assert.Equal("socks.example", Ui.Find<XPTextBox>(uc, "txtProxyIP").Text);
 					Assert.Equal("hu", Ui.Find<XPTextBox>(uc, "txtHTTPProxyUserName").Text);
+					// off and on again, on the saved type: its fields come back
+					Ui.Find<CheckBox>(uc, "cbProxyEnable").Checked = false;
+					Ui.Find<CheckBox>(uc, "cbProxyEnable").Checked = true;
+					Assert.True(Ui.Find<XPTextBox>(uc, "txtHTTPProxyIP").Visible);
 
 					// proxy off, saved again: no proxy at the next start
 					Ui.Find<CheckBox>(uc, "cbProxyEnable").Checked = false;
