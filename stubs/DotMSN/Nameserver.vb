@@ -284,6 +284,17 @@ Public Class NSMessageHandler
         End SyncLock
     End Sub
 
+    ''' <summary>The oldest conversation waiting for mail, taken off the waiting list (Nothing if none)</summary>
+    Private Function takeJoin(ByVal mail As String) As SBMessageHandler
+        SyncLock pJoins
+            Dim i As Integer = pJoins.FindIndex(Function(j) j.Key = mail.ToLowerInvariant())
+            If i < 0 Then Return Nothing
+            Dim sb As SBMessageHandler = pJoins(i).Value
+            pJoins.RemoveAt(i)
+            Return sb
+        End SyncLock
+    End Function
+
     Friend Sub connected()
         Send("LOGIN " & pMessenger.Credentials.Account & " " & pMessenger.Credentials.Password)
     End Sub
@@ -389,14 +400,7 @@ Public Class NSMessageHandler
                     p = line.Split(New Char() {" "c}, 3)
                     c = contactOf(p(1))
                     c.pName = p(2)
-                    Dim sb As SBMessageHandler = Nothing
-                    SyncLock pJoins
-                        Dim i As Integer = pJoins.FindIndex(Function(j) j.Key = p(1).ToLowerInvariant())
-                        If i >= 0 Then
-                            sb = pJoins(i).Value
-                            pJoins.RemoveAt(i)
-                        End If
-                    End SyncLock
+                    Dim sb As SBMessageHandler = takeJoin(p(1))
                     If sb IsNot Nothing Then sb.joined(c)
                 Case "MSG" ' MSG mail text
                     p = line.Split(New Char() {" "c}, 3)
@@ -406,12 +410,7 @@ Public Class NSMessageHandler
                         RaiseEvent AuthenticationError(Me, New ExceptionEventArgs(New UnauthorizedAccessException("Authentication failed for " & pMessenger.Credentials.Account)))
                     Else
                         ' A refused CALL: no one joins the conversation that waited for it.
-                        If p.Length > 4 AndAlso p(3) = "CALL" Then
-                            SyncLock pJoins
-                                Dim i As Integer = pJoins.FindIndex(Function(j) j.Key = p(4).ToLowerInvariant())
-                                If i >= 0 Then pJoins.RemoveAt(i)
-                            End SyncLock
-                        End If
+                        If p.Length > 4 AndAlso p(3) = "CALL" Then takeJoin(p(4))
                         RaiseEvent ServerErrorReceived(Me, New MSNErrorEventArgs(CType(CInt(p(1)), MSNError)))
                     End If
                 Case "OUT"

@@ -18,25 +18,6 @@ namespace MSNBotUI.Tests
 	/// </summary>
 	public class PanelTests
 	{
-		/// <summary>A bot as the add-bot wizard leaves it, saved.</summary>
-		static Bot NewBot(StartUp appli, string name, int port)
-		{
-			appli.passLogin = "admin";
-			appli.mb.loadConfiguration("admin");
-			appli.mb.addBot();
-			Bot b = appli.mb.getLastBot();
-			b.Name = name;
-			b.setOwner("bot@localhost", "botpass");
-			b.setConnection("localhost", port);
-			b.setPlugin("defaultPlugin");
-			b.modifyDisplayName(name);
-			b.webProxyHost = b.webProxyUsername = b.webProxyPassword = "";
-			b.proxyHost = b.proxyUsername = b.proxyPassword = "";
-			b.proxyEnabled = false;
-			appli.mb.saveConfiguration(appli.passLogin);
-			return b;
-		}
-
 		/// <summary>Shows the main window with the given node of the bot selected.</summary>
 		static frmPrincipale Show(string botName, int child)
 		{
@@ -62,7 +43,7 @@ namespace MSNBotUI.Tests
 			MSNServer.Server server = new MSNServer.Server(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "accounts.txt"));
 			server.Start(0);
 			StartUp appli = Ui.Start();
-			Bot b = NewBot(appli, "panelbot", server.Port);
+			Bot b = Ui.NewBot(appli, "panelbot", server.Port);
 			List<string> seen = new List<string>();
 			TcpClient alice = new TcpClient("localhost", server.Port);
 			StreamWriter w = new StreamWriter(alice.GetStream()) { AutoFlush = true };
@@ -109,7 +90,7 @@ namespace MSNBotUI.Tests
 		public void ConnectionPanelSavesAppliesAndReadsBackTheProxy()
 		{
 			StartUp appli = Ui.Start();
-			Bot b = NewBot(appli, "proxybot", 1863);
+			Bot b = Ui.NewBot(appli, "proxybot", 1863);
 			try
 			{
 				using (frmPrincipale f = Show("proxybot", 0))

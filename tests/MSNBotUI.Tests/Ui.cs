@@ -35,6 +35,25 @@ namespace MSNBotUI.Tests
 			return appli;
 		}
 
+		/// <summary>A bot as the add-bot wizard leaves it, saved.</summary>
+		public static msnbot.msnbotapp.msnbot.bot NewBot(StartUp appli, string name, int port)
+		{
+			appli.passLogin = "admin";
+			appli.mb.loadConfiguration("admin");
+			appli.mb.addBot();
+			msnbot.msnbotapp.msnbot.bot b = appli.mb.getLastBot();
+			b.Name = name;
+			b.setOwner("bot@localhost", "botpass");
+			b.setConnection("localhost", port);
+			b.setPlugin("defaultPlugin");
+			b.modifyDisplayName(name);
+			b.webProxyHost = b.webProxyUsername = b.webProxyPassword = "";
+			b.proxyHost = b.proxyUsername = b.proxyPassword = "";
+			b.proxyEnabled = false;
+			appli.mb.saveConfiguration(appli.passLogin);
+			return b;
+		}
+
 		public static msnbot.msnbotapp.msnbot.bot Bot(msnbot.msnbotapp.msnbot mb, string name)
 		{
 			IEnumerator e = mb.botEnumerator;

@@ -71,17 +71,7 @@ namespace MSNBotUI.Tests
 		public void AStoredBotWithoutAWebProxyHostIsLoadedAndSavedAgain()
 		{
 			StartUp appli = Ui.Start();
-			appli.mb.loadConfiguration("admin");
-			appli.mb.addBot();
-			msnbot.msnbotapp.msnbot.bot b = appli.mb.getLastBot();
-			b.Name = "older";
-			b.setOwner("older@example.com", "botpass");
-			b.setConnection("127.0.0.1", 1863);
-			b.setPlugin("defaultPlugin");
-			b.modifyDisplayName("Older");
-			b.webProxyHost = b.webProxyUsername = b.webProxyPassword = "";
-			b.proxyHost = b.proxyUsername = b.proxyPassword = "";
-			appli.mb.saveConfiguration("admin");
+			Ui.NewBot(appli, "older", 1863);
 			using (Microsoft.Win32.RegistryKey k = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"Software\Lanlavia Technology\bots\older", true))
 				k.DeleteValue("WebProxyHost");
 
