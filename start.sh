@@ -4,10 +4,10 @@
 set -e
 cd "$(dirname "$0")"
 dotnet build stubs/MSNServer/MSNServer.vbproj -nologo -v q --disable-build-servers
-dotnet build 003_MSNBotUI/src/MSNBotUI.csproj -nologo -v q --disable-build-servers
-bash 003_MSNBotUI/settings/install.sh
+dotnet build MSNBotUI/src/MSNBotUI.csproj -nologo -v q --disable-build-servers
+bash MSNBotUI/settings/install.sh
 mono stubs/MSNServer/bin/Debug/net48/MSNServer.exe &
 server=$!
 trap 'kill $server' EXIT
-cd 003_MSNBotUI/src/bin/Debug/net48
+cd MSNBotUI/src/bin/Debug/net48
 MONO_IOMAP=all mono MSNBotUI.exe
