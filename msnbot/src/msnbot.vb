@@ -161,7 +161,7 @@ Public Class msnbot
                Dim botServer As String
                Dim botConnectionPort As Integer
                Dim botPlugin As String
-               Dim botAutoRECO As Boolean
+               Dim botAutoReconnect As Boolean
 
                Dim botProxyHost As String
                Dim botProxyPort As Integer
@@ -202,7 +202,7 @@ Public Class msnbot
                        botConnectionPort = botKey.GetValue("Port")
 
                        botPlugin = botKey.GetValue("ActivePlugin")
-                       botAutoRECO = botKey.GetValue("AutoReconnect")
+                       botAutoReconnect = botKey.GetValue("AutoReconnect")
 
                        'Load proxy configuration
                        ' A missing host is read as "", since the hosts are later written back with
@@ -246,7 +246,7 @@ Public Class msnbot
                            getLastBot.setPlugin("defaultPlugin")
                        End If
                        getLastBot.modifyDisplayName(botDisplayName)
-                       getLastBot.autoReconnect = botAutoRECO
+                       getLastBot.autoReconnect = botAutoReconnect
 
                        'Operate proxy configuration
                        getLastBot.proxyHost = botProxyHost
@@ -447,21 +447,21 @@ Public Class msnbot
        End Sub
 
        Public Sub updatePluginList()
-           Dim dirs() As String
+           Dim pluginFiles() As String
            Dim j As Integer
 
            Try
-               dirs = System.IO.Directory.GetFiles(pAppPath & "\plugins\", "*.dll")
+               pluginFiles = System.IO.Directory.GetFiles(pAppPath & "\plugins\", "*.dll")
 
                ' The list is cleared only after GetFiles succeeds, so a missing folder keeps the
                ' previous list.
                pPluginsList.Clear()
 
-               For j = 0 To dirs.Length - 1
+               For j = 0 To pluginFiles.Length - 1
                    ' Keeps only the file name after the last backslash or slash. For example,
                    ' "C:\bots\plugins\echo.dll" is 24 characters long with its last backslash at
                    ' position 16, so Right takes 8 characters: "echo.dll".
-                   pPluginsList.Add(Right(dirs(j), dirs(j).Length - InStrRev(dirs(j).Replace("/", "\"), "\", -1, CompareMethod.Text)))
+                   pPluginsList.Add(Right(pluginFiles(j), pluginFiles(j).Length - InStrRev(pluginFiles(j).Replace("/", "\"), "\", -1, CompareMethod.Text)))
                Next
 
            Catch ex As Exception
@@ -495,20 +495,20 @@ Public Class msnbot
        ''' <param name="botName">Bot name</param>
        Private Shared Sub deleteBotConfiguration(ByVal botName As String)
 
-           Dim configKey As Microsoft.Win32.RegistryKey
+           Dim botsKey As Microsoft.Win32.RegistryKey
            Dim softwareKey As Microsoft.Win32.RegistryKey
 
            ' Every exception is dropped here. The caller gets no signal when the key is missing
            ' or cannot be deleted.
            Try
                softwareKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Lanlavia Technology", True)
-               configKey = softwareKey.OpenSubKey("bots", True)
+               botsKey = softwareKey.OpenSubKey("bots", True)
 
                ' Removes the bot key together with all its values and subkeys.
-               configKey.DeleteSubKeyTree(botName)
-               configKey.Flush()
+               botsKey.DeleteSubKeyTree(botName)
+               botsKey.Flush()
 
-               configKey.Close()
+               botsKey.Close()
                softwareKey.Close()
 
            Catch ex As Exception
@@ -524,11 +524,11 @@ Public Class msnbot
        Private Shared Function cryptPassword(ByVal passwd As String, ByVal key As String) As String
 
            Dim crypted As Byte()
-           Dim tmp As Byte()
+           Dim passwordBytes As Byte()
            Dim rawBlock As Byte() 'concatenate 16 bytes with crypted password
            Dim MyRijndael As New System.Security.Cryptography.RijndaelManaged
-           Dim PemKey As Byte()
-           PemKey = System.Text.Encoding.UTF8.GetBytes(key)
+           Dim keyBytes As Byte()
+           keyBytes = System.Text.Encoding.UTF8.GetBytes(key)
            Dim MySHA256 As New System.Security.Cryptography.SHA256Managed
 
            ' An empty password is stored as an empty string and is not encrypted. decryptPassword
@@ -541,7 +541,7 @@ Public Class msnbot
                ' The AES key is the SHA-256 digest of the UTF-8 key string, so it is always 32
                ' bytes whatever the key length. decryptPassword must hash the same string the
                ' same way.
-               MyRijndael.Key = MySHA256.ComputeHash(PemKey)
+               MyRijndael.Key = MySHA256.ComputeHash(keyBytes)
                ' A new random IV is drawn on every call, so the same password gives a different
                ' stored string on each save. Compare passwords only after decrypting them.
                MyRijndael.GenerateIV()
@@ -550,9 +550,9 @@ Public Class msnbot
                Dim msEncrypt As New System.IO.MemoryStream()
                Dim csEncrypt As New System.Security.Cryptography.CryptoStream(msEncrypt, encryptor, System.Security.Cryptography.CryptoStreamMode.Write)
 
-               tmp = System.Text.Encoding.UTF8.GetBytes(passwd)
+               passwordBytes = System.Text.Encoding.UTF8.GetBytes(passwd)
 
-               csEncrypt.Write(tmp, 0, tmp.Length)
+               csEncrypt.Write(passwordBytes, 0, passwordBytes.Length)
                csEncrypt.FlushFinalBlock()
                crypted = msEncrypt.ToArray()
 
@@ -586,7 +586,7 @@ Public Class msnbot
            Dim Block As Byte()
            Dim decodedPasswd As String
            Dim i As Integer
-           Dim initVector As Byte() 'encrypted bytes following the 16 bytes of initialisation vector
+           Dim cipherBytes As Byte() 'encrypted bytes following the 16 bytes of initialisation vector
            Dim MyRijndael As New System.Security.Cryptography.RijndaelManaged
            Dim IV As Byte()
            ReDim IV(15)
@@ -602,38 +602,38 @@ Public Class msnbot
                ' An upper bound of Length - 17 gives Length - 16 elements, the ciphertext after
                ' the IV. Data shorter than 16 bytes makes the bound invalid, which throws and
                ' ends in the empty return.
-               ReDim initVector(Block.Length - 17)
+               ReDim cipherBytes(Block.Length - 17)
 
                Array.Copy(Block, 0, IV, 0, 16)
-               Array.Copy(Block, 16, initVector, 0, initVector.Length)
+               Array.Copy(Block, 16, cipherBytes, 0, cipherBytes.Length)
 
-               Dim tmp As Byte()
-               Dim PemKey As Byte()
-               PemKey = System.Text.Encoding.UTF8.GetBytes(key)
+               Dim plainBytes As Byte()
+               Dim keyBytes As Byte()
+               keyBytes = System.Text.Encoding.UTF8.GetBytes(key)
                Dim MySHA256 As New System.Security.Cryptography.SHA256Managed
                ' The key must be derived exactly as in cryptPassword. A different key string does
                ' not give the password back, and a padding failure ends in the empty return
                ' below.
-               MyRijndael.Key = MySHA256.ComputeHash(PemKey)
+               MyRijndael.Key = MySHA256.ComputeHash(keyBytes)
 
                Dim decryptor As System.Security.Cryptography.ICryptoTransform = MyRijndael.CreateDecryptor(MyRijndael.Key, IV)
-               Dim msPassword As New System.IO.MemoryStream(initVector)
+               Dim msPassword As New System.IO.MemoryStream(cipherBytes)
                Dim csDecrypt As New System.Security.Cryptography.CryptoStream(msPassword, decryptor, System.Security.Cryptography.CryptoStreamMode.Read)
 
                ' This buffer is one byte longer than the ciphertext, and padding makes the
                ' plaintext shorter still, so its tail stays zero. The loop below drops those zero
                ' characters. For example, a 5-character password has 16 bytes of ciphertext,
                ' which leaves 12 zero bytes after the text.
-               ReDim tmp(initVector.Length)
-               csDecrypt.Read(tmp, 0, tmp.Length)
-               Dim tmp2 As Char()
-               tmp2 = System.Text.Encoding.UTF8.GetString(tmp).ToCharArray
+               ReDim plainBytes(cipherBytes.Length)
+               csDecrypt.Read(plainBytes, 0, plainBytes.Length)
+               Dim plainChars As Char()
+               plainChars = System.Text.Encoding.UTF8.GetString(plainBytes).ToCharArray
 
                ' Char Nothing is the zero character, so this loop keeps every character except
                ' zero. A password that itself contains a zero character loses it.
-               For i = 0 To tmp2.Length - 1
-                   If tmp2(i) <> Nothing Then
-                       decodedPasswd = decodedPasswd & tmp2(i).ToString
+               For i = 0 To plainChars.Length - 1
+                   If plainChars(i) <> Nothing Then
+                       decodedPasswd = decodedPasswd & plainChars(i).ToString
                    End If
                Next
 
@@ -651,13 +651,13 @@ Public Class msnbot
        ''' <returns>MD5 string</returns>
        Public Shared Function cryptAdminPassword(ByVal passwd As String) As String
 
-           Dim tmp As Byte() = System.Text.Encoding.UTF8.GetBytes(passwd)
+           Dim passwordBytes As Byte() = System.Text.Encoding.UTF8.GetBytes(passwd)
            Dim ProvMD5 As New System.Security.Cryptography.MD5CryptoServiceProvider
 
            ' MD5 gives 16 bytes, so the Base64 result is always 24 characters ending in "==". The
            ' same input always gives the same string, so a typed password can be compared with
            ' adminPassword.
-           Return System.Convert.ToBase64String(ProvMD5.ComputeHash(tmp))
+           Return System.Convert.ToBase64String(ProvMD5.ComputeHash(passwordBytes))
            'use system.convert to convert byte in string
        End Function
 
@@ -753,7 +753,7 @@ Public Class msnbot
            Private pReverseList As Hashtable
 
            'Connexion config/status
-           Private pWaintingDisplayName As String 'Display name to put in when first connexion is established
+           Private pWaitingDisplayName As String 'Display name to put in when first connexion is established
            Private pLanguage As XihSolutions.DotMSN.cultureType
            Private pProxyHost As String
            Private pProxyPort As Integer
@@ -764,7 +764,7 @@ Public Class msnbot
            Private pWebProxyPort As Integer
            Private pWebProxyUsername As String
            Private pWebProxyPassword As String
-           Private proxyW As System.Net.WebProxy
+           Private pWebProxy As System.Net.WebProxy
 
            'Used for disconnection
            Private pAbort As Boolean
@@ -892,7 +892,7 @@ Public Class msnbot
                    If pConnected = True Then
                        Return pDisplayName
                    End If
-                   Return pWaintingDisplayName
+                   Return pWaitingDisplayName
                End Get
            End Property
 
@@ -1095,11 +1095,11 @@ Public Class msnbot
                                    End If
 
                                    uri.Scheme = "http"  'System.net.webproxyvariable
-                                   proxyW = New System.Net.WebProxy(uri.Uri)
+                                   pWebProxy = New System.Net.WebProxy(uri.Uri)
                                    ' An HTTP-only setup forces the SOCKS type to None, so an
                                    ' earlier SOCKS setting does not stay combined with it.
                                    pMessenger.ConnectivitySettings.ProxyType = XihSolutions.DotMSN.ProxyType.None
-                                   pMessenger.ConnectivitySettings.WebProxy = proxyW
+                                   pMessenger.ConnectivitySettings.WebProxy = pWebProxy
 
                                End If
 
@@ -1158,9 +1158,9 @@ Public Class msnbot
                                    End If
 
                                    uri1.Scheme = "http"  'System.net.webproxyvariable
-                                   proxyW = New System.Net.WebProxy(uri1.Uri)
+                                   pWebProxy = New System.Net.WebProxy(uri1.Uri)
                                    pMessenger.ConnectivitySettings.ProxyType = XihSolutions.DotMSN.ProxyType.None
-                                   pMessenger.ConnectivitySettings.WebProxy = proxyW
+                                   pMessenger.ConnectivitySettings.WebProxy = pWebProxy
 
                                End If
 
@@ -1188,9 +1188,9 @@ Public Class msnbot
                                    End If
 
                                    uri1.Scheme = "http"  'System.net.webproxyvariable
-                                   proxyW = New System.Net.WebProxy(uri1.Uri)
+                                   pWebProxy = New System.Net.WebProxy(uri1.Uri)
                                    pMessenger.ConnectivitySettings.ProxyType = XihSolutions.DotMSN.ProxyType.None
-                                   pMessenger.ConnectivitySettings.WebProxy = proxyW
+                                   pMessenger.ConnectivitySettings.WebProxy = pWebProxy
 
                                End If
                                If proxyHost <> "" And proxyPort <> 0 Then
@@ -1311,13 +1311,13 @@ Public Class msnbot
            ''' <param name="contact"> input contact object</param>
            ''' <returns>MSNContact object</returns>
            Private Shared Function makeMSNContact(ByVal contact As XihSolutions.DotMSN.Contact) As ImsnBotPlugin.MSNContact
-               Dim tmp As String
+               Dim groupName As String
 
                ' Contacts with no group get the group name "Unknown".
                If contact.ContactGroup Is Nothing Then
-                   tmp = "Unknown"
+                   groupName = "Unknown"
                Else
-                   tmp = contact.ContactGroup.Name
+                   groupName = contact.ContactGroup.Name
                End If
 
                ' A status not listed here makes the function return Nothing.
@@ -1326,53 +1326,53 @@ Public Class msnbot
                    Case XihSolutions.DotMSN.PresenceStatus.Away
                        Return New ImsnBotPlugin.MSNContact(contact.Name, contact.Mail, contact.Blocked, _
                        contact.OnAllowedList, contact.OnBlockedList, contact.OnReverseList, contact.OnForwardList, _
-                       tmp, ImsnBotPlugin.contactStatus.Away, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
+                       groupName, ImsnBotPlugin.contactStatus.Away, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
 
                    Case XihSolutions.DotMSN.PresenceStatus.BRB
                        Return New ImsnBotPlugin.MSNContact(contact.Name, contact.Mail, contact.Blocked, _
                            contact.OnAllowedList, contact.OnBlockedList, contact.OnReverseList, contact.OnForwardList, _
-                           tmp, ImsnBotPlugin.contactStatus.BRB, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
+                           groupName, ImsnBotPlugin.contactStatus.BRB, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Busy
                        Return New ImsnBotPlugin.MSNContact(contact.Name, contact.Mail, contact.Blocked, _
                        contact.OnAllowedList, contact.OnBlockedList, contact.OnReverseList, contact.OnForwardList, _
-                       tmp, ImsnBotPlugin.contactStatus.Busy, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
+                       groupName, ImsnBotPlugin.contactStatus.Busy, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Hidden
                        Return New ImsnBotPlugin.MSNContact(contact.Name, contact.Mail, contact.Blocked, _
                            contact.OnAllowedList, contact.OnBlockedList, contact.OnReverseList, contact.OnForwardList, _
-                           tmp, ImsnBotPlugin.contactStatus.Hidden, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
+                           groupName, ImsnBotPlugin.contactStatus.Hidden, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Idle
                        Return New ImsnBotPlugin.MSNContact(contact.Name, contact.Mail, contact.Blocked, _
                            contact.OnAllowedList, contact.OnBlockedList, contact.OnReverseList, contact.OnForwardList, _
-                           tmp, ImsnBotPlugin.contactStatus.Idle, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
+                           groupName, ImsnBotPlugin.contactStatus.Idle, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Lunch
                        Return New ImsnBotPlugin.MSNContact(contact.Name, contact.Mail, contact.Blocked, _
                            contact.OnAllowedList, contact.OnBlockedList, contact.OnReverseList, contact.OnForwardList, _
-                           tmp, ImsnBotPlugin.contactStatus.Lunch, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
+                           groupName, ImsnBotPlugin.contactStatus.Lunch, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Offline
                        Return New ImsnBotPlugin.MSNContact(contact.Name, contact.Mail, contact.Blocked, _
                            contact.OnAllowedList, contact.OnBlockedList, contact.OnReverseList, contact.OnForwardList, _
-                           tmp, ImsnBotPlugin.contactStatus.Offline, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
+                           groupName, ImsnBotPlugin.contactStatus.Offline, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
 
 
                    Case XihSolutions.DotMSN.PresenceStatus.Online
                        Return New ImsnBotPlugin.MSNContact(contact.Name, contact.Mail, contact.Blocked, _
                            contact.OnAllowedList, contact.OnBlockedList, contact.OnReverseList, contact.OnForwardList, _
-                           tmp, ImsnBotPlugin.contactStatus.Online, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
+                           groupName, ImsnBotPlugin.contactStatus.Online, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Phone
                        Return New ImsnBotPlugin.MSNContact(contact.Name, contact.Mail, contact.Blocked, _
                            contact.OnAllowedList, contact.OnBlockedList, contact.OnReverseList, contact.OnForwardList, _
-                           tmp, ImsnBotPlugin.contactStatus.Phone, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
+                           groupName, ImsnBotPlugin.contactStatus.Phone, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Unknown
                        Return New ImsnBotPlugin.MSNContact(contact.Name, contact.Mail, contact.Blocked, _
                            contact.OnAllowedList, contact.OnBlockedList, contact.OnReverseList, contact.OnForwardList, _
-                           tmp, ImsnBotPlugin.contactStatus.Unknown, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
+                           groupName, ImsnBotPlugin.contactStatus.Unknown, contact.HomePhone, contact.MobileDevice.ToString, contact.MobilePhone, contact.WorkPhone)
 
                End Select
            End Function
@@ -1500,8 +1500,8 @@ Public Class msnbot
 
                ' A name set while offline wins. With none pending, the account mail becomes the
                ' display name.
-               If pWaintingDisplayName <> "" Then
-                   modifyDisplayName(pWaintingDisplayName)
+               If pWaitingDisplayName <> "" Then
+                   modifyDisplayName(pWaitingDisplayName)
                Else
                    modifyDisplayName(pOwner.Mail)
                End If
@@ -1513,7 +1513,7 @@ Public Class msnbot
                pSpooler.Enabled = True
 
                'Display name initialization
-               pDisplayName = pWaintingDisplayName
+               pDisplayName = pWaitingDisplayName
                pPlugin.displayName = pOwner.Name
 
                'Watching for connexion
@@ -1677,36 +1677,36 @@ Public Class msnbot
            ''' <summary>Handler from NS event</summary>
            Private Sub pNS_ContactAdded(ByVal sender As Object, ByVal e As XihSolutions.DotMSN.ListMutateEventArgs) Handles pNS.ContactAdded
 
-               Dim tmp As ImsnBotPlugin.MSNContact
-               tmp = makeMSNContact(e.Contact)
+               Dim contact As ImsnBotPlugin.MSNContact
+               contact = makeMSNContact(e.Contact)
 
                ' The local list is refreshed before the host and the plugin are told, so both see
                ' the list with the new contact.
                Select Case e.AffectedList
                    Case XihSolutions.DotMSN.MSNLists.AllowedList
                        internAllowedListUpdate()
-                       RaiseEvent contactAdded(Me, tmp, ImsnBotPlugin.msnlists.allowedList)
+                       RaiseEvent contactAdded(Me, contact, ImsnBotPlugin.msnlists.allowedList)
                        pPlugin.allowedList = pAllowedList
-                       pPlugin.ContactAdded(tmp, ImsnBotPlugin.msnlists.allowedList)
+                       pPlugin.ContactAdded(contact, ImsnBotPlugin.msnlists.allowedList)
 
                    Case XihSolutions.DotMSN.MSNLists.BlockedList
                        internBlockedListUpdate()
-                       RaiseEvent contactAdded(Me, tmp, ImsnBotPlugin.msnlists.blockedList)
+                       RaiseEvent contactAdded(Me, contact, ImsnBotPlugin.msnlists.blockedList)
                        pPlugin.blockedList = pBlockedList
-                       pPlugin.ContactAdded(tmp, ImsnBotPlugin.msnlists.blockedList)
+                       pPlugin.ContactAdded(contact, ImsnBotPlugin.msnlists.blockedList)
 
                    Case XihSolutions.DotMSN.MSNLists.ForwardList
                        internForwardListUpdate()
                        internForwardListUpdate()
-                       RaiseEvent contactAdded(Me, tmp, ImsnBotPlugin.msnlists.forwardList)
+                       RaiseEvent contactAdded(Me, contact, ImsnBotPlugin.msnlists.forwardList)
                        pPlugin.forwardList = pForwardList
-                       pPlugin.ContactAdded(tmp, ImsnBotPlugin.msnlists.forwardList)
+                       pPlugin.ContactAdded(contact, ImsnBotPlugin.msnlists.forwardList)
 
                    Case XihSolutions.DotMSN.MSNLists.ReverseList
                        internReverseListUpdate()
-                       RaiseEvent contactAdded(Me, tmp, ImsnBotPlugin.msnlists.reverseList)
+                       RaiseEvent contactAdded(Me, contact, ImsnBotPlugin.msnlists.reverseList)
                        pPlugin.reverseList = pReverseList
-                       pPlugin.ContactAdded(tmp, ImsnBotPlugin.msnlists.reverseList)
+                       pPlugin.ContactAdded(contact, ImsnBotPlugin.msnlists.reverseList)
                End Select
 
            End Sub
@@ -1743,34 +1743,34 @@ Public Class msnbot
            ''' <summary>Handler from NS event</summary>
            Private Sub pNS_ContactRemoved(ByVal sender As Object, ByVal e As XihSolutions.DotMSN.ListMutateEventArgs) Handles pNS.ContactRemoved
 
-               Dim tmp As ImsnBotPlugin.MSNContact
-               tmp = makeMSNContact(e.Contact)
+               Dim contact As ImsnBotPlugin.MSNContact
+               contact = makeMSNContact(e.Contact)
 
                Select Case e.AffectedList
                    Case XihSolutions.DotMSN.MSNLists.AllowedList
                        internAllowedListUpdate()
-                       RaiseEvent contactRemoved(Me, tmp, ImsnBotPlugin.msnlists.allowedList)
+                       RaiseEvent contactRemoved(Me, contact, ImsnBotPlugin.msnlists.allowedList)
                        pPlugin.allowedList = pAllowedList
-                       pPlugin.ContactRemoved(tmp, ImsnBotPlugin.msnlists.allowedList)
+                       pPlugin.ContactRemoved(contact, ImsnBotPlugin.msnlists.allowedList)
 
                    Case XihSolutions.DotMSN.MSNLists.BlockedList
                        internBlockedListUpdate()
-                       RaiseEvent contactRemoved(Me, tmp, ImsnBotPlugin.msnlists.blockedList)
+                       RaiseEvent contactRemoved(Me, contact, ImsnBotPlugin.msnlists.blockedList)
                        pPlugin.blockedList = pBlockedList
-                       pPlugin.ContactRemoved(tmp, ImsnBotPlugin.msnlists.blockedList)
+                       pPlugin.ContactRemoved(contact, ImsnBotPlugin.msnlists.blockedList)
 
                    Case XihSolutions.DotMSN.MSNLists.ForwardList
                        internForwardListUpdate()
-                       RaiseEvent contactRemoved(Me, tmp, ImsnBotPlugin.msnlists.forwardList)
+                       RaiseEvent contactRemoved(Me, contact, ImsnBotPlugin.msnlists.forwardList)
 
                        pPlugin.forwardList = pForwardList
-                       pPlugin.ContactRemoved(tmp, ImsnBotPlugin.msnlists.forwardList)
+                       pPlugin.ContactRemoved(contact, ImsnBotPlugin.msnlists.forwardList)
 
                    Case XihSolutions.DotMSN.MSNLists.ReverseList
                        internReverseListUpdate()
-                       RaiseEvent contactRemoved(Me, tmp, ImsnBotPlugin.msnlists.reverseList)
+                       RaiseEvent contactRemoved(Me, contact, ImsnBotPlugin.msnlists.reverseList)
                        pPlugin.reverseList = pReverseList
-                       pPlugin.ContactRemoved(tmp, ImsnBotPlugin.msnlists.reverseList)
+                       pPlugin.ContactRemoved(contact, ImsnBotPlugin.msnlists.reverseList)
                End Select
            End Sub
 
@@ -1792,62 +1792,59 @@ Public Class msnbot
                pPlugin.forwardList = pForwardList
                pPlugin.reverseList = pReverseList
 
-               Dim tmp As ImsnBotPlugin.MSNContact = makeMSNContact(e.Contact)
+               Dim contact As ImsnBotPlugin.MSNContact = makeMSNContact(e.Contact)
 
                ' Here the plugin is told before the host event, the reverse of the order in the
                ' add and remove handlers.
                Select Case e.Contact.Status
                    Case XihSolutions.DotMSN.PresenceStatus.Away
-                       pPlugin.ContactStatusChange(tmp, ImsnBotPlugin.contactStatus.Away)
-                       RaiseEvent statusChange(Me, tmp, ImsnBotPlugin.contactStatus.Away)
+                       pPlugin.ContactStatusChange(contact, ImsnBotPlugin.contactStatus.Away)
+                       RaiseEvent statusChange(Me, contact, ImsnBotPlugin.contactStatus.Away)
 
                    Case XihSolutions.DotMSN.PresenceStatus.BRB
-                       pPlugin.ContactStatusChange(tmp, ImsnBotPlugin.contactStatus.BRB)
-                       RaiseEvent statusChange(Me, tmp, ImsnBotPlugin.contactStatus.BRB)
+                       pPlugin.ContactStatusChange(contact, ImsnBotPlugin.contactStatus.BRB)
+                       RaiseEvent statusChange(Me, contact, ImsnBotPlugin.contactStatus.BRB)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Busy
-                       pPlugin.ContactStatusChange(tmp, ImsnBotPlugin.contactStatus.Busy)
-                       RaiseEvent statusChange(Me, tmp, ImsnBotPlugin.contactStatus.Busy)
+                       pPlugin.ContactStatusChange(contact, ImsnBotPlugin.contactStatus.Busy)
+                       RaiseEvent statusChange(Me, contact, ImsnBotPlugin.contactStatus.Busy)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Hidden
-                       pPlugin.ContactStatusChange(tmp, ImsnBotPlugin.contactStatus.Hidden)
-                       RaiseEvent statusChange(Me, tmp, ImsnBotPlugin.contactStatus.Hidden)
+                       pPlugin.ContactStatusChange(contact, ImsnBotPlugin.contactStatus.Hidden)
+                       RaiseEvent statusChange(Me, contact, ImsnBotPlugin.contactStatus.Hidden)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Idle
-                       pPlugin.ContactStatusChange(tmp, ImsnBotPlugin.contactStatus.Idle)
-                       RaiseEvent statusChange(Me, tmp, ImsnBotPlugin.contactStatus.Idle)
+                       pPlugin.ContactStatusChange(contact, ImsnBotPlugin.contactStatus.Idle)
+                       RaiseEvent statusChange(Me, contact, ImsnBotPlugin.contactStatus.Idle)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Lunch
-                       pPlugin.ContactStatusChange(tmp, ImsnBotPlugin.contactStatus.Lunch)
-                       RaiseEvent statusChange(Me, tmp, ImsnBotPlugin.contactStatus.Lunch)
+                       pPlugin.ContactStatusChange(contact, ImsnBotPlugin.contactStatus.Lunch)
+                       RaiseEvent statusChange(Me, contact, ImsnBotPlugin.contactStatus.Lunch)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Offline
-                       pPlugin.ContactStatusChange(tmp, ImsnBotPlugin.contactStatus.Offline)
-                       RaiseEvent statusChange(Me, tmp, ImsnBotPlugin.contactStatus.Offline)
+                       pPlugin.ContactStatusChange(contact, ImsnBotPlugin.contactStatus.Offline)
+                       RaiseEvent statusChange(Me, contact, ImsnBotPlugin.contactStatus.Offline)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Online
-                       pPlugin.ContactStatusChange(tmp, ImsnBotPlugin.contactStatus.Online)
-                       RaiseEvent statusChange(Me, tmp, ImsnBotPlugin.contactStatus.Online)
+                       pPlugin.ContactStatusChange(contact, ImsnBotPlugin.contactStatus.Online)
+                       RaiseEvent statusChange(Me, contact, ImsnBotPlugin.contactStatus.Online)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Phone
-                       pPlugin.ContactStatusChange(tmp, ImsnBotPlugin.contactStatus.Phone)
-                       RaiseEvent statusChange(Me, tmp, ImsnBotPlugin.contactStatus.Phone)
+                       pPlugin.ContactStatusChange(contact, ImsnBotPlugin.contactStatus.Phone)
+                       RaiseEvent statusChange(Me, contact, ImsnBotPlugin.contactStatus.Phone)
 
                    Case XihSolutions.DotMSN.PresenceStatus.Unknown
-                       pPlugin.ContactStatusChange(tmp, ImsnBotPlugin.contactStatus.Unknown)
-                       RaiseEvent statusChange(Me, tmp, ImsnBotPlugin.contactStatus.Unknown)
+                       pPlugin.ContactStatusChange(contact, ImsnBotPlugin.contactStatus.Unknown)
+                       RaiseEvent statusChange(Me, contact, ImsnBotPlugin.contactStatus.Unknown)
 
                End Select
            End Sub
 
            ''' <summary>Handler from NS event</summary>
            Private Sub pNS_ServerErrorReceived(ByVal sender As Object, ByVal e As XihSolutions.DotMSN.MSNErrorEventArgs) Handles pNS.ServerErrorReceived
-               Dim msnError As XihSolutions.DotMSN.MSNError
-
-               msnError = e.MSNError
                ' Each known server error goes to the host first, then to the plugin. Any other
                ' code is reported as Internal_server_error.
-               Select Case msnError
+               Select Case e.MSNError
                    Case XihSolutions.DotMSN.MSNError.AlreadyInMode
                        RaiseEvent errorReceived(Me, ImsnBotPlugin.errorMessage.Already_in_the_same_place)
                        pPlugin.MSNErrorReceived(ImsnBotPlugin.errorMessage.Already_in_the_same_place)
@@ -1966,32 +1963,32 @@ Public Class msnbot
 
 
            Private Sub pNS_ReverseAdded(ByVal sender As Object, ByVal e As XihSolutions.DotMSN.ContactEventArgs) Handles pNS.ReverseAdded
-               Dim tmp As ImsnBotPlugin.MSNContact
-               tmp = makeMSNContact(e.Contact)
+               Dim contact As ImsnBotPlugin.MSNContact
+               contact = makeMSNContact(e.Contact)
 
                internReverseListUpdate()
                pPlugin.reverseList = pReverseList
-               RaiseEvent reverseAdded(Me, tmp)
-               pPlugin.ReverseAdded(tmp)
+               RaiseEvent reverseAdded(Me, contact)
+               pPlugin.ReverseAdded(contact)
            End Sub
 
            Private Sub pNS_ReverseRemoved(ByVal sender As Object, ByVal e As XihSolutions.DotMSN.ContactEventArgs) Handles pNS.ReverseRemoved
-               Dim tmp As ImsnBotPlugin.MSNContact
+               Dim contact As ImsnBotPlugin.MSNContact
 
-               tmp = makeMSNContact(e.Contact)
+               contact = makeMSNContact(e.Contact)
 
                internReverseListUpdate()
 
                pPlugin.reverseList = pReverseList
-               RaiseEvent reverseRemoved(Me, tmp)
-               pPlugin.ReverseRemoved(tmp)
+               RaiseEvent reverseRemoved(Me, contact)
+               pPlugin.ReverseRemoved(contact)
            End Sub
 
            ''' <summary>Handle change display name from NS events</summary>
            Private Sub pOwner_ScreenNameChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles pOwner.ScreenNameChanged
                ' Both the pending and the live name are updated, so the same name is applied
                ' again after a reconnect.
-               pWaintingDisplayName = sender.Name
+               pWaitingDisplayName = sender.Name
                pDisplayName = sender.Name
                pPlugin.displayName = sender.Name
                RaiseEvent displayNameChanged(Me, sender.Name)
@@ -2011,15 +2008,15 @@ Public Class msnbot
 
            ''' <summary>Generic handler for received Message</summary>
            Private Sub messageReceivedHandler(ByVal sender As Object, ByVal e As XihSolutions.DotMSN.TextMessageEventArgs)
-               Dim tmp As ImsnBotPlugin.MSNContact
+               Dim contact As ImsnBotPlugin.MSNContact
 
-               tmp = makeMSNContact(e.Sender)
+               contact = makeMSNContact(e.Sender)
                ' The switchboard is closed as soon as the message arrives; the text is already in
                ' e. Replies go through the spooler, which opens its own conversation.
                CType(sender, XihSolutions.DotMSN.SBMessageHandler).Close()
-               RaiseEvent messageReceived(Me, e.Message.Text, tmp)
+               RaiseEvent messageReceived(Me, e.Message.Text, contact)
 
-               pPlugin.MessageReceived(e.Message.Text, tmp)
+               pPlugin.MessageReceived(e.Message.Text, contact)
 
            End Sub
 
@@ -2150,7 +2147,7 @@ Public Class msnbot
                    ' waiting for the next connection.
                    pPlugin.displayName = pOwner.Name
                Else
-                   pPlugin.displayName = pWaintingDisplayName
+                   pPlugin.displayName = pWaitingDisplayName
                End If
 
            End Sub
@@ -2441,7 +2438,7 @@ Public Class msnbot
 
                Else
                    ' While offline, the name is kept and applied at the next synchronization.
-                   pWaintingDisplayName = newDisplayName
+                   pWaitingDisplayName = newDisplayName
                End If
            End Sub
 
@@ -2721,8 +2718,7 @@ Public Class msnbot
                    Dim msgDialog As Dialog
                    Dim sMessage As spooledMessage
 
-                   ' Nothing for an Integer is 0, so this tests Count = 0.
-                   If fifoList.Count = Nothing Then
+                   If fifoList.Count = 0 Then
                        Exit Sub
                    End If
 
