@@ -154,10 +154,10 @@ namespace MSNBotUI
 		private void InputBoxPlugin_Load(object sender, System.EventArgs e)
 		{
 			// Same list and names as ucBot4: the plugins folder's files, each up to its first dot.
-			IEnumerator e2 = appli.mb.pluginEnumerator;
-			while(e2.MoveNext())
+			IEnumerator plugins = appli.mb.pluginEnumerator;
+			while(plugins.MoveNext())
 			{
-				lstPlugins.Items.Add(e2.Current.ToString().Split('.')[0]);
+				lstPlugins.Items.Add(plugins.Current.ToString().Split('.')[0]);
 			}
 			if(lstPlugins.Items.Count > 0)
 			{

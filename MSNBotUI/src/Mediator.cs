@@ -197,7 +197,6 @@ namespace MSNBotUI
 						tb.Controls[3].Text=selectedBot.activePluginName;
 						tb.Controls[2].Text=selectedBot.activePluginAuthor;
 						tb.Controls[1].Text=selectedBot.activePluginVersion;
-						XPTaskBox tb2=(XPTaskBox)taskPanel.taskBoxList[7];
 						// Box 8 goes lower (y 312) when box 7 sits above it, and higher (y 200)
 						// when box 7 is hidden.
 						if(!selectedBot.IsConnected)
@@ -209,7 +208,7 @@ namespace MSNBotUI
 							tb.Location=new Point(8,200);
 						}
 						UserControl u=selectedBot.getPluginUserControl();
-						((ScrollableControl)u).AutoScroll=true;
+						u.AutoScroll=true;
 						modifyPanelDroit(u);
 						taskPanel.modify(indices);
 						taskPanel.Refresh();
@@ -394,7 +393,7 @@ namespace MSNBotUI
 					string line;
 					while((line=sr.ReadLine())!=null)
 					{
-						string[] tab=(line as string).Split('\t');
+						string[] tab=line.Split('\t');
 						int image;
 						if(tab.Length<4 || !int.TryParse(tab[3],out image))
 							continue;

@@ -712,12 +712,12 @@ namespace MSNBotUI
 		/// </summary>
 		public msnbot.msnbotapp.msnbot.bot getBot(string name)
 		{
-			System.Collections.IEnumerator monEnum2 = appli.mb.botEnumerator;
-			monEnum2.Reset();
+			System.Collections.IEnumerator monEnum = appli.mb.botEnumerator;
+			monEnum.Reset();
 
-			while(monEnum2.MoveNext())
+			while(monEnum.MoveNext())
 			{
-				msnbot.msnbotapp.msnbot.bot currentBot = (msnbot.msnbotapp.msnbot.bot)monEnum2.Current;
+				msnbot.msnbotapp.msnbot.bot currentBot = (msnbot.msnbotapp.msnbot.bot)monEnum.Current;
 				if(currentBot.Name == name)
 				{
 					return currentBot;
@@ -755,11 +755,10 @@ namespace MSNBotUI
 			StreamWriter monStreamW = new StreamWriter(Application.StartupPath + "\\logs\\" + botName.ToLower() + ".log", true);
 			
 			string[] heureEnSec;
-			string tm = (DateTime.Now.TimeOfDay.ToString());
 			// TimeOfDay.ToString() gives "hh:mm:ss.fffffff", for example "14:03:27.1234567".
 			// Splitting on '.' keeps "14:03:27". When there are no fractional seconds there is no
 			// dot, and element 0 is still the whole time.
-			heureEnSec = tm.Split(char.Parse("."));
+			heureEnSec = DateTime.Now.TimeOfDay.ToString().Split('.');
 			
 			// Each line has tab-separated fields: date, time, message and icon index (0 normal, 2
 			// error). Messages from outside pass through replaceInvalidChar, so a tab or line
@@ -863,11 +862,11 @@ namespace MSNBotUI
 		private void quitAll()
 		{
 			//Deconnexion des bots
-			IEnumerator myEnumerator1 = appli.mb.botEnumerator;
-			myEnumerator1.Reset();
-			while(myEnumerator1.MoveNext())
+			IEnumerator myEnumerator = appli.mb.botEnumerator;
+			myEnumerator.Reset();
+			while(myEnumerator.MoveNext())
 			{
-				msnbot.msnbotapp.msnbot.bot currentBot = (msnbot.msnbotapp.msnbot.bot)myEnumerator1.Current;
+				msnbot.msnbotapp.msnbot.bot currentBot = (msnbot.msnbotapp.msnbot.bot)myEnumerator.Current;
 				if(currentBot.IsConnected)
 				{
 					currentBot.disconnect();

@@ -392,7 +392,7 @@ namespace MSNBotUI
 
         private void ucBot1_Load(object sender, EventArgs e)
         {
-            // Erstelle ein neuen Bot.
+            // Crée un nouveau bot.
             this.appli.mb.addBot ();
             msnbot.msnbotapp.msnbot.bot lastBot = this.appli.mb.getLastBot();
 

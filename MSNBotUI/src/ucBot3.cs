@@ -50,7 +50,7 @@ namespace MSNBotUI
         
         protected override void Dispose(bool disposing)
         {
-            if ((disposing && (this.components != null)))
+            if (disposing && this.components != null)
             {
                 this.components.Dispose();
             }
@@ -369,15 +369,12 @@ namespace MSNBotUI
         private void btnSuivant_Click(object sender, System.EventArgs e)
         {
             // Both fields are required. Whitespace alone counts as filled.
-            if (((this.txtNom.Text == "") 
-                        || (this.txtNomAff.Text == "")))
+            if (this.txtNom.Text == "" || this.txtNomAff.Text == "")
             {
                 MessageBox.Show(this.resources.GetString("msgBoxFields.Text"), this.resources.GetString("msgBoxFields.Title"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
                 return;
             }
-            if (((this.checkName(this.txtNom.Text) 
-                        && (this.nameAlreadyUsed(this.txtNom.Text) == false)) 
-                        == true))
+            if (this.checkName(this.txtNom.Text) && !this.nameAlreadyUsed(this.txtNom.Text))
             {
                 // The bot was created by an earlier step; this fills in the last bot in the list
                 // rather than making a new one.
@@ -410,7 +407,7 @@ namespace MSNBotUI
                 // The comparison is case-insensitive, so names that differ only in case count as
                 // taken. The new bot is probably in the enumeration too, but its name is only set
                 // after this check.
-                if ((((bot)(bIter.Current)).Name.ToLower() == name.ToLower()))
+                if (((bot)bIter.Current).Name.ToLower() == name.ToLower())
                 {
                     return true;
                 }
@@ -427,16 +424,13 @@ namespace MSNBotUI
             {
                 // This tests the whole name, not the current character, so a name made only of
                 // spaces is refused. Spaces inside a longer name pass.
-                if ((name.Trim() == ""))
+                if (name.Trim() == "")
                 {
                     return false;
                 }
                 // Any control, punctuation or symbol character rejects the name. Letters, digits
                 // and spaces pass.
-                if (((Char.IsControl(c) 
-                            || (Char.IsPunctuation(c) 
-                            || Char.IsSymbol(c))) 
-                            == true))
+                if (Char.IsControl(c) || Char.IsPunctuation(c) || Char.IsSymbol(c))
                 {
                     return false;
                 }

@@ -242,10 +242,10 @@ namespace MSNBotUI{
                 return;
             }
             //on assigne le plugin au bot
-            b.setPlugin((string)lstPlugins.SelectedItem.ToString());
+            b.setPlugin(lstPlugins.SelectedItem.ToString());
             //on met a jour les parametre du bot
             b.webProxyHost  ="";
-            // Zero port and empty strings together with NOPROXY and proxyEnabled false leave the
+            // Zero port and empty strings together with None and proxyEnabled false leave the
             // bot connecting without any proxy.
             b.webProxyPort =0 ;
             b.webProxyUsername="" ;
@@ -277,10 +277,10 @@ namespace MSNBotUI{
         private void ucBot4_Load(object sender, System.EventArgs e)
         {
             //on recupere la liste des plugins
-            IEnumerator e2=appli.mb.pluginEnumerator;
-            while(e2.MoveNext())
+            IEnumerator plugins=appli.mb.pluginEnumerator;
+            while(plugins.MoveNext())
             {
-                string pName=e2.Current.ToString();
+                string pName=plugins.Current.ToString();
                 String[] t=pName.Split('.');
                 // Keeps only the text before the first dot, so "Echo.dll" is listed as "Echo" and
                 // "a.b.c" as "a"; Split always returns at least one element, so t[0] exists even

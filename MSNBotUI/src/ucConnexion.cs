@@ -870,8 +870,7 @@ namespace MSNBotUI
 				// name must match the file's default namespace and name. The picture it replaces
 				// is released.
 				if (pictureBox.Image != null) pictureBox.Image.Dispose();
-				Image i = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.direct.png"));
-				pictureBox.Image = i ;
+				pictureBox.Image = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.direct.png"));
 
 				btnValider.Location = new Point(168, 312+72);
 			}
@@ -980,8 +979,7 @@ namespace MSNBotUI
 				hideAllProxyFields();
 
 				if (pictureBox.Image != null) pictureBox.Image.Dispose();
-				Image i = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.direct.png"));
-				pictureBox.Image = i ;
+				pictureBox.Image = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.direct.png"));
 
 				btnValider.Location = new Point(168, 384);
 			}
@@ -1003,39 +1001,34 @@ namespace MSNBotUI
 					// bot.proxyTypes member silently stops the picture and fields from switching.
 					switch (comboProxyType.SelectedItem.ToString()) {
 						case "HTTPOnly":
-							Image i1 = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.http.png"));
-							pictureBox.Image = i1 ;
+							pictureBox.Image = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.http.png"));
 							
 							hideSocksProxyFields();
 							showHTTPProxyFields();
 
 							break;
 						case "Socks4Only":
-							Image i2 = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.socks4.png"));
-							pictureBox.Image = i2 ;
+							pictureBox.Image = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.socks4.png"));
 
 							hideHTTPProxyFields();
 							showSocksProxyFields();
 
 							break;
 						case "Socks5Only":
-							Image i3 = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.socks5.png"));
-							pictureBox.Image = i3 ;
+							pictureBox.Image = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.socks5.png"));
 							
 							hideHTTPProxyFields();
 							showSocksProxyFields();
 
 							break;
 						case "Socks4andHTTP":
-							Image i4 = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.httpandsocks4.png"));
-							pictureBox.Image = i4 ;
+							pictureBox.Image = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.httpandsocks4.png"));
 
 							showAllProxyFields();
 
 							break;
 						case "Socks5andHTTP":
-							Image i5 = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.httpandsocks5.png"));
-							pictureBox.Image = i5 ;
+							pictureBox.Image = new Bitmap(Assembly.GetExecutingAssembly().GetManifestResourceStream("MSNBotUI.httpandsocks5.png"));
 
 							showAllProxyFields();
 

@@ -6,7 +6,7 @@ using System.Windows.Forms;
 namespace MSNBotUI
 {
 	/// <summary>
-	/// Panel for changing the bot's administrator name.
+	/// Panel for changing the administrator's name.
 	/// </summary>
 	public class ucNom : System.Windows.Forms.UserControl
 	{
@@ -155,7 +155,7 @@ namespace MSNBotUI
 		#endregion
 
 		/// <summary>
-		/// Order matters: the name is applied to the running bot before the save, so the saved
+		/// Order matters: the name is handed to the bot manager before the save, so the saved
 		/// configuration carries the new name. The save is given the current login password.
 		/// Nothing here checks the text, so an empty name is applied and saved as typed.
 		/// </summary>
