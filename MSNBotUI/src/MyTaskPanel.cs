@@ -5,7 +5,7 @@ using System.Collections;
 namespace MSNBotUI
 {
 	/// <summary>
-	/// Description résumée de MyTasbPanel.
+	/// Description résumée de MyTaskPanel.
 	/// </summary>
 	public class MyTaskPanel:XPTaskPanel
 	{

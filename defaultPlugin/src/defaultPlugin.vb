@@ -1,7 +1,4 @@
 ''' <summary>
-''' This Namespace contain the specific MSN bot Components
-''' </summary>
-''' <summary>
 ''' Default Plugin implementation for MSNbot
 ''' </summary>
 Public Class defaultPlugin
@@ -302,8 +299,6 @@ Public Class defaultPlugin
     ''' for repeats, so two messages from one contact get two identical answers.
     ''' </summary>
     Public Sub MessageReceived(ByVal message As String, ByVal contact As msnbotplugin.msnbotapp.ImsnBotPlugin.MSNContact) Implements msnbotplugin.msnbotapp.ImsnBotPlugin.MessageReceived
-        Dim msgToSend As String
-
         ' Both the checkbox and the host-set connection flag must be true. A bot that is only
         ' connecting (isBotConnecting) gets no reply. And is not short-circuiting, so both
         ' sides are always evaluated.
@@ -311,10 +306,9 @@ Public Class defaultPlugin
             ' The text box is read on every message, so edits take effect on the next reply
             ' without re-enabling. An empty box still raises sendMessage, with an empty
             ' string.
-            msgToSend = txt_text2send.Text
             ' The reply goes to the sender's Email, so contact must not be Nothing. Sending is
             ' left to the host through the event.
-            RaiseEvent sendMessage(contact.Email, msgToSend)
+            RaiseEvent sendMessage(contact.Email, txt_text2send.Text)
         End If
     End Sub
 

@@ -16,7 +16,7 @@ using Bot = msnbot.msnbotapp.msnbot.bot;
 namespace MSNBotUI.Tests
 {
 	/// <summary>
-	/// The main window's jobs: its tree, task panel links, menus and the bots' events, with bots
+	/// What the main window does: its tree, task panel links, menus and the bots' events, with bots
 	/// signed in to the stand-in server on a free port.
 	/// </summary>
 	public class MainWindowTests : IDisposable

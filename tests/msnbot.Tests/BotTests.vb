@@ -1,5 +1,5 @@
 ''' <summary>
-''' The bot jobs through msnbot's own code, against the stand-in server started on a free port
+''' What a bot does, through msnbot's own code, against the stand-in server started on a free port
 ''' with the accounts shipped beside it (bot@localhost and its contacts alice, bob, carol, dave).
 ''' </summary>
 Public Class BotTests
